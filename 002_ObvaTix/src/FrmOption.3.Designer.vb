@@ -1,0 +1,4 @@
+Partial Class FrmOption
+    Inherits System.Windows.Forms.Form
+
+End Class
