@@ -6,7 +6,7 @@ Imports System.Net
 
 Module ModMain
     '로컬 DB Open 
-    Public APP_Path As String = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase) '소스 경로
+    Public APP_Path As String = IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath) '소스 경로
     ''' <summary>
     ''' The database path is built from the folder of the running assembly.
     ''' </summary>
