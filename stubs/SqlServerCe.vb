@@ -86,9 +86,9 @@ Namespace System.Data.SqlServerCe
             End Set
         End Property
 
-        Public ReadOnly Property Parameters As SqliteParameterCollection
+        Public ReadOnly Property Parameters As SqlCeParameterCollection
             Get
-                Return m_Inner.Parameters
+                Return New SqlCeParameterCollection(m_Inner.Parameters)
             End Get
         End Property
 
@@ -102,6 +102,18 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Dispose() Implements IDisposable.Dispose
             m_Inner.Dispose()
+        End Sub
+    End Class
+
+    Public Class SqlCeParameterCollection
+        Private ReadOnly m_Inner As SqliteParameterCollection
+
+        Friend Sub New(ByVal parameters As SqliteParameterCollection)
+            m_Inner = parameters
+        End Sub
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            m_Inner.AddWithValue(parameterName, value)
         End Sub
     End Class
 

@@ -58,11 +58,11 @@ Public Class CardSettleTests
         Same("기본", GetOptionValue("ServerPort", "기본"), "with no database")
         Dim engine As New System.Data.SqlServerCe.SqlCeEngine("Data Source=" & APP_Path & "\DBS\dbMain.sdf")
         engine.CreateDatabase()
-        Check(SQLEXECUTE("CREATE TABLE options(code NVARCHAR(20) NOT NULL, detail NVARCHAR(200) NULL)"), "create options")
-        Check(SQLEXECUTE("INSERT INTO options (code, detail) VALUES ('포트', '50002')"), "insert")
+        Check(ModMain.SQLEXECUTE("CREATE TABLE options(code NVARCHAR(20) NOT NULL, detail NVARCHAR(200) NULL)"), "create options")
+        Check(ModMain.SQLEXECUTE("INSERT INTO options (code, detail) VALUES ('포트', '50002')"), "insert")
         Same("50002", GetOptionValue("포트", "x"))
         Same("x", GetOptionValue("없는키", "x"), "a missing key")
-        Check(Not SQLEXECUTE("INSERT INTO nothing VALUES (1)"), "bad SQL gives False")
+        Check(Not ModMain.SQLEXECUTE("INSERT INTO nothing VALUES (1)"), "bad SQL gives False")
     End Sub
 
     Public Sub Text_RPadByDefaultEncodingBytes_DateFormatByLength()

@@ -37,6 +37,7 @@ Public Module Runner
                 Next
             Next
         Next
+        StopServer()
         Console.WriteLine(passed & " passed, " & failed & " failed")
         Return If(failed = 0, 0, 1)
     End Function

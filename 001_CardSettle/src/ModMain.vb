@@ -20,10 +20,61 @@ Module ModMain
     Public g_sNum As String        '송장번호키
     Public g_bNumView As Boolean = True '바코드와 일반송장번호 눈에 띄게 하기 
     Public g_iStoreCode As Integer '보관점번호
+
+    Public g_sVersion As String = "Ver. 1.1.1" '프로그램 버젼
+    Public g_sDBUpGradeVer As String = "111" '서버와 맞추는 버젼 번호
+    Public g_nTimerTime As Integer = 1000 '저장 안내 표시 시간(ms)
+    Public g_sUserId As String = "" '로그인 아이디
+    Public g_sUserhp As String = "" '사용자 핸드폰
+    Public g_nOcode As Integer '사업장 코드
+    Public g_sOname As String = "" '사업장명
+    Public g_sProbunfu As String = "" '상품 분류
+    Public g_sStoreCode As String = "" '담당 창고 코드
+    Public g_sCusTomCode As String = "" '선택 거래처 코드
+    Public g_bInternet As Boolean '다운로드 성공 여부
+    Public g_dCurnpoint, g_dSavePoint, g_dUsePoint, g_dPointPecent, g_dRecepMoney As Double '포인트
+    Public g_iTypeWon, g_iTypeWonRnd As Integer '다중단가 원단위 처리, 자리수
+    Public gg_sOUernm, gg_sOComnm, gg_sOCeonm, gg_sOAddr1, gg_sOAddr2, gg_sOTelno1, gg_sOCompno As String '사업장 정보
+
+    Public m_eBSG As enmBuySellGubun '주문/매입/매출 구분
+    Public m_eOrder As enmSuBalGubun '수주/발주 구분
+    Public m_bOk As Boolean '반품 번호 입력 확인
+    Public m_sNewNum As String = "" '반품 전표 번호
+
+    '옵션 (Option_Check)
+    Public BUYPRICEHIDE_Opt As Boolean
+    Public DanBase As String = "1"
+    Public SpecialPriceUse_Opt As String = "0"
+    Public SelectMyStore_Opt, SelectDCKind_Opt As Integer
+    Public PrintFont_Opt, PrintMemo_Opt, PrintTitle_Opt, PrintBlank_Opt, PrintPageNum_Opt As String
+    Public PrtTitleVeiw_Opt, PrtDateVeiw_Opt, PrtGongVeiw_Opt, PrtBatVeiw_Opt, PrtTotalCnt_Opt, PrtTotalVeiw_Opt As String
+    Public PrtPointVeiw_Opt, PrtToipVeiw_Opt, PrtOldMisuVeiw_Opt, PrtNowMisuVeiw_Opt, PrtSainVeiw_Opt As String
+    Public SelectStartSave_Opt, SelectStockMsg_Opt, UseMultyPrice_Opt, ChargeCustomer_Opt, SelectBoxUse_Opt As String
+    Public SelectJuBuy_Opt, SelectAddQnt_Opt, SelectInJego_Opt, SelectSPPrice_Opt, KeyBoardView_Opt, KeyNumView_Opt As String
+
+    Public Enum enmBuySellGubun
+        BSG_주문 = 1
+        BSG_매입 = 2
+        BSG_매출 = 3
+    End Enum
+
+    Public Enum enmSuBalGubun
+        SBG_수주 = 1
+        SBG_발주 = 2
+    End Enum
+
+    Public Enum DealBuySale
+        eBuy = 2
+        eSale = 3
+    End Enum
+
+    Public Enum eProgFalg
+        Flg_Read = 0
+    End Enum
    
     Function GetSQLResult(ByVal SendMsg As String) As String '조회문 보내기
-        Dim mPort As Integer = 50002
-        Dim mIP As String = "203.0.113.10" '포스전용IP
+        Dim mPort As Integer = Val(GetOptionValue("ServerPort", "50002"))
+        Dim mIP As String = GetOptionValue("ServerIP", "203.0.113.10") '포스전용IP
 
         Dim clientSocket As TcpClient = Nothing
         ' An array bound of 16384 gives 16385 bytes, and the read below leaves the last byte
@@ -202,6 +253,49 @@ Module ModMain
         ' Pads to iLen*2 bytes in the default encoding; "abc" with iLen 5 becomes "abc  " plus 5
         ' spaces, 10 characters.
         Return sFill & New String(Convert.ToChar(" "), iLen * 2 - System.Text.Encoding.Default.GetByteCount(sFill))
+    End Function
+
+    Public Sub SetOptionValue(ByVal strKey As String, ByVal strValue As String)
+        Dim conn As SqlCeConnection = Nothing
+        Try
+            conn = New SqlCeConnection(connStr)
+            conn.Open()
+            cmd = conn.CreateCommand
+            cmd.CommandText = "DELETE FROM options WHERE code = @code"
+            cmd.Parameters.AddWithValue("@code", strKey)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO options (code, detail) VALUES (@code, @detail)"
+            cmd.Parameters.AddWithValue("@detail", strValue)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        Finally
+            If conn IsNot Nothing Then conn.Close()
+        End Try
+    End Sub
+
+    '거래번호(14자리), 실패하면 ""
+    Public Function GetNewNum() As String
+        Try
+            GetNewNum = Format(Now, "yyyyMMddHHmmss")
+        Catch ex As Exception
+            GetNewNum = ""
+        End Try
+    End Function
+
+    '각 화면 Load 공통 설정
+    Public Sub FormInit(ByVal frm As Form)
+        Cursor.Current = Cursors.WaitCursor
+        frm.Location = New Point(0, 0)
+    End Sub
+
+    '금액 -> "1,234"
+    Public Function MFormat(ByVal vAmount As Object) As String
+        MFormat = Format(Val(vAmount), "#,##0")
+    End Function
+
+    '"1,234" -> "1234"
+    Public Function CurrenceNum(ByVal sAmount As String) As String
+        CurrenceNum = Replace(sAmount, ",", "")
     End Function
 
     Public Function DataFormatChange(ByVal sdate As String) As String

@@ -21,8 +21,6 @@ Public Class FrmLogin
                 Application.Exit()
             End If
 
-            Call ReOptions()
-
             Me.Width = 244
             Me.Height = 325
             Me.Location = New Point(0, -24)
@@ -36,6 +34,7 @@ Public Class FrmLogin
 
                 CreateDB()
                 CreateTable()
+                Call ReOptions()
             End If
 
             Call Load_UserLogin()
@@ -170,6 +169,7 @@ Public Class FrmLogin
 
                 SetOptionValue("UserLogin", g_sUserId)
                 SetOptionValue("UserPasswd", txtUserPass.Text)
+                SetOptionValue("UserSave", IIf(chkSave.Checked, "1", "0"))
 
                 Call OfficeInformation()
                 Call PCoptSave()
