@@ -68,8 +68,11 @@ Public Module Fixture
     ''' <summary>Closes what an earlier FrmLogin of this process holds, as if that instance had ended.</summary>
     Public Sub ReleaseMutex()
         For Each fd As String In Directory.GetFiles("/proc/self/fd")
-            Dim target As String = New Mono.Unix.UnixSymbolicLinkInfo(fd).ContentsPath
-            If Path.GetFileName(target).StartsWith("coredll-mutex-") Then close(CInt(Path.GetFileName(fd)))
+            Try
+                Dim target As String = New Mono.Unix.UnixSymbolicLinkInfo(fd).ContentsPath
+                If Path.GetFileName(target).StartsWith("coredll-mutex-") Then close(CInt(Path.GetFileName(fd)))
+            Catch ex As IOException ' an fd that closed meanwhile
+            End Try
         Next
     End Sub
 

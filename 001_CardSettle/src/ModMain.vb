@@ -282,10 +282,11 @@ Module ModMain
         End Try
     End Function
 
-    '각 화면 Load 공통 설정
+    '각 화면 Load 공통 설정 (단말기 화면 240x320)
     Public Sub FormInit(ByVal frm As Form)
         Cursor.Current = Cursors.WaitCursor
         frm.Location = New Point(0, 0)
+        frm.Size = New Size(240, 320)
     End Sub
 
     '금액 -> "1,234"
