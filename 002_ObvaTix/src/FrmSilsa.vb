@@ -453,9 +453,8 @@ Public Class FrmSilsa
 
             sRet = GetSQLResult(sQry)  '/2010-07-19
 
-            ' Here the whole trimmed reply is compared with "e", not only its first character as
-            ' in the loaders.
-            If Trim(sRet) <> "e" Then
+            ' As in the loaders, a reply starting with "e" (server or connection error) fails.
+            If sRet.Substring(0, 1) <> "e" Then
                 '/저장 메시지
                 Call MesaageSave()
                 '/재고실사 재조회
@@ -582,7 +581,7 @@ Public Class FrmSilsa
         End If
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click, BtnClose2.Click
         Me.Close()
     End Sub
 

@@ -105,8 +105,7 @@ Public Class FrmTrade
         ByVal sNewNum As String)
 
         Cursor.Current = Cursors.WaitCursor
-        ' When the reply is exactly "s", the grid keeps its previous rows but m_RowCount becomes
-        ' 0. Printing then lists no items until a search returns rows.
+        ' When the reply is exactly "s", the grid is emptied and m_RowCount becomes 0.
         m_RowCount = 0
         m_RowCount = Load_Search_Trader( _
             DGTradeSearch, _
@@ -216,7 +215,7 @@ Public Class FrmTrade
             sTemp_sub = GetSQLResult(sTemp)
 
             ' The reply starts with a one-character status. "e" means the server reported an
-            ' error. Exactly "s" leaves the grid as it was and returns 0. Anything else is rows
+            ' error. Exactly "s" empties the grid and returns 0. Anything else is rows
             ' following the status character. An empty reply makes Substring throw and ends in the
             ' Catch below.
             If sTemp_sub.Substring(0, 1) = "e" Then
@@ -224,6 +223,7 @@ Public Class FrmTrade
                 Load_Search_Trader = 0
                 Exit Function
             ElseIf sTemp_sub = "s" Then
+                CType(DG1.DataSource, DataTable).Clear()
             Else
                 dtResult.Columns.Add(New DataColumn("S", GetType(String)))
                 dtResult.Columns.Add(New DataColumn("거래번호", GetType(String)))
@@ -480,7 +480,7 @@ Public Class FrmTrade
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As Object, _
-            ByVal e As System.EventArgs) Handles MenuItem3.Click
+            ByVal e As System.EventArgs) Handles MenuItem3.Click, BtnCls2.Click
         Close()
     End Sub
 
@@ -506,7 +506,7 @@ Public Class FrmTrade
     End Sub
 
     Private Sub btnCclose_Click(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs) Handles btnCclose.Click
+            ByVal e As System.EventArgs) Handles btnCclose.Click, btnCclose2.Click
         pnlCustomer.Visible = False
     End Sub
 

@@ -65,6 +65,14 @@ INSERT INTO special_price (ccode, pcode, amount) VALUES ('2001', 'P001', 900);
 -- 다중단가: 매출(part 1) 1단계(우리슈퍼의 multypriceno 1)의 새우과자, 금액 그대로(pricetype 0)
 INSERT INTO multy_price (pcode, part, pseq, price, pricetype) VALUES ('P002', 1, 1, 1100, 0);
 
+-- 지난 매출 전표 (사용자 01): 2024-05-01 행복마트 두 줄, 2024-05-02 우리슈퍼 한 줄 (FrmTrade의 조회 기간)
+INSERT INTO sale (deallistno, dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, amount, tax, dc, total, scode, charge, regucode)
+VALUES ('202405010001', '2024-05-01', '2001', 'P001', '컵라면', '65g', 0, 10, 10, 900, 8182, 818, 0, 9000, 1, '01', '01');
+INSERT INTO sale (deallistno, dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, amount, tax, dc, total, scode, charge, regucode)
+VALUES ('202405010001', '2024-05-01', '2001', 'P002', '새우과자', '90g', 0, 5, 5, 1200, 5455, 545, 0, 6000, 1, '01', '01');
+INSERT INTO sale (deallistno, dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, amount, tax, dc, total, scode, charge, regucode)
+VALUES ('202405020001', '2024-05-02', '2002', 'P003', '사이다', '1.5L', 0, 2, 2, 1800, 3273, 327, 0, 3600, 1, '01', '01');
+
 -- 카드사
 INSERT INTO crcard (code, name, hidden) VALUES (1, '국민카드', 0);
 INSERT INTO crcard (code, name, hidden) VALUES (2, '신한카드', 0);
