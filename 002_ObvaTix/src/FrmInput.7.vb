@@ -341,8 +341,8 @@ Partial Public Class FrmInput
 
         Try
             Cursor.Current = Cursors.WaitCursor
-            ' Refuses to add once more than 50 lines already exist.
-            If Traderdt.Rows.Count > 50 Then
+            ' Refuses to add once 50 lines already exist.
+            If Traderdt.Rows.Count >= 50 Then
                 MsgBox("한번에 처리 할 수 있는 내역은 50건 입니다. 현재 50건을 초과 하였습니다.")
                 Exit Sub
             End If

@@ -20,9 +20,9 @@ Partial Public Class FrmInput
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
 
-        ' VisibleRowCount is 0 only when the grid shows no rows. That makes it the guard against
-        ' deleting from, or sending, an empty slip.
-        If DGTrade.VisibleRowCount = 0 Then
+        ' No line in Traderdt is the guard against deleting from, or sending, an empty slip (the
+        ' grid's VisibleRowCount also counts the desktop grid's empty new-row line).
+        If Traderdt.Rows.Count = 0 Then
             MessageBox.Show("삭제 할 데이터가 없습니다.")
             Return
         End If
@@ -70,7 +70,7 @@ Partial Public Class FrmInput
         Dim sendData As String = ""             '전송데이타
         Dim retdata As String
 
-        If DGTrade.VisibleRowCount = 0 Then
+        If Traderdt.Rows.Count = 0 Then
             MessageBox.Show("전송 데이타가 없습니다.")
             Return
         End If
@@ -135,8 +135,9 @@ Partial Public Class FrmInput
 
 
         retdata = GetSQLResult(sData)
-        ' Only a bare "e" counts as failure. On success the slip is cleared by cleartext(True).
-        If Trim(retdata) <> "e" Then
+        ' A reply starting with "e" (the server's failure, or GetSQLResult's own when the connection
+        ' fails) counts as failure. On success the slip is cleared by cleartext(True).
+        If Strings.Left(Trim(retdata), 1) <> "e" Then
             MessageBox.Show("전송 완료 되었습니다")
             cleartext(True)
 
@@ -149,7 +150,7 @@ Partial Public Class FrmInput
     End Sub
 
 
-    Private Sub Print_Start()
+    Private Sub Print_Start() Handles BtnPnt2.Click
         Dim se As Integer = 1
         Dim pNum As Integer = 0
 
@@ -243,6 +244,7 @@ Partial Public Class FrmInput
                     ' that lines saved earlier do not carry over to the new customer.
                     txtCcode.Text = DGCustomer.Item(0, 0).ToString
                     txtCName.Text = DGCustomer.Item(0, 1).ToString
+                    g_sCusTomCode = txtCcode.Text
 
                 '18.06.09 **************
                 '거래처 수정 시 임시저장 데이터 초기화
@@ -685,6 +687,7 @@ Partial Public Class FrmInput
             nR = DGCustomer.CurrentCell.RowNumber
             txtCcode.Text = DGCustomer.Item(nR, 0).ToString
             txtCName.Text = DGCustomer.Item(nR, 1).ToString
+            g_sCusTomCode = txtCcode.Text
 
             pnlCustomer.Visible = False
 

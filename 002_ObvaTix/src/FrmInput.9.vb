@@ -133,7 +133,7 @@ Partial Public Class FrmInput
                     Cursor.Current = Cursors.Default
                     ' Process.Start does not wait, so this handler returns while the card program
                     ' runs.
-                    Process.Start(APP_Path & "\CardSettle.exe", "")
+                    Process.Start(IO.Path.Combine(APP_Path, "CardSettle.exe"), "")
 
             End Select
         Catch ex As Exception

@@ -225,7 +225,7 @@ Friend Module modDBGrid
 
             Result = GetSQLResult(sSQL)
 
-            If Result = "e" Then
+            If Left(Result, 1) = "e" Then
                 MsgBox("전송데이타에 문제가 발생했습니다.")
                 Load_Customer = 0
                 Exit Function
