@@ -329,4 +329,169 @@ Public Class InputTests
         Check(f.IsDisposed, "닫기 closes")
     End Sub
 
+    ' ---------------------------------------------------------------- rules
+
+    ''' <summary>Sets an option as FrmOption saves it and loads the options as FrmMain does.</summary>
+    Private Sub SetOption(ByVal key As String, ByVal value As String)
+        SetOptionValue(key, value)
+        Option_Check()
+    End Sub
+
+    Public Sub Merge_OnlyWithTheOption_BoxesAndPiecesAddUp()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "미래")
+        Line(f, "사이다", "2")
+        Line(f, "사이다", "1")
+        Same(2, Rows(f).Rows.Count, "option off: two lines")
+        SetOption("SelectAddQnt", "True")
+        Line(f, "생수", "0", "2")
+        Line(f, "생수", "3", "1")
+        Same(3, Rows(f).Rows.Count, "option on: merged")
+        Same("3|3|21", Cell(f, 2, 3) & "|" & Cell(f, 2, 4) & "|" & Cell(f, 2, 5), "3 boxes of 6 + 3")
+        Same("0", Cell(f, 0, 3) & "", "first 사이다 line untouched")
+    End Sub
+
+    Public Sub StockCheck_ForSalesWithTheOption_BoxesCountedInPieces()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "미래")
+        Line(f, "초코", "6")
+        Same(0, Messages.Count, "option off: no question")
+        SetOption("SelectStockMsg", "True")
+        Line(f, "초코", "5")
+        Same(0, Messages.Count, "enough stock: no question")
+        Answers.Enqueue(DialogResult.No)
+        Line(f, "초코", "0", "1")
+        Same("재고가 부족합니다. 그래도 처리하시겠습니까?", Messages.Single(), "1 box of 8 > 5")
+        Same(2, Rows(f).Rows.Count)
+        f.i_cbWhere.SelectedIndex = 1
+        Customer(f, "미래")
+        Line(f, "초코", "6")
+        Same(1, Messages.Count, "purchases: no question")
+        Same(1, Rows(f).Rows.Count)
+    End Sub
+
+    Public Sub DiscountKinds_AsTypedOrPerPiece()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "미래")
+        Product(f, "사이다")
+        f.txtQty.Text = "3"
+        f.TxtDC.Text = "100"
+        f.BtnSave.PerformClick()
+        Same("100", Cell(f, 0, 11), "kind 0: as typed")
+        Same("5,300", f.TxtTotal.Text, "3 x 1800 - 100")
+        SetOption("DCKind", "1")
+        Product(f, "사이다")
+        f.txtQty.Text = "3"
+        f.TxtDC.Text = "100"
+        f.BtnSave.PerformClick()
+        Same("300", Cell(f, 1, 11), "kind 1: per piece")
+        Same("10,400", f.TxtTotal.Text, "5300 + 5400 - 300")
+    End Sub
+
+    Public Sub SpecialAndMultiPrice_ByOptionsTypesAndRounding()
+        Dim f As FrmInput = Open(2)
+        Server("INSERT INTO multy_price (pcode, part, pseq, price, pricetype) VALUES ('P003', 1, 1, 84, 2)")
+        Server("INSERT INTO multy_price (pcode, part, pseq, price, pricetype) VALUES ('P004', 1, 1, 150, 1)")
+        Server("INSERT INTO multy_price (pcode, part, pseq, price, pricetype) VALUES ('P001', 1, 1, 950, 0)")
+        Server("INSERT INTO multy_price (pcode, part, pseq, price, pricetype) VALUES ('P001', 0, 1, 700, 0)")
+        Server("UPDATE customer SET multypriceno = 1 WHERE code IN ('2001', '1001')")
+        Customer(f, "행복")
+        Product(f, "사이다")
+        Same("1800|기본", f.TxtPrice.Text & "|" & f.LabDan.Text, "multi price off")
+        SetOption("UseMultyPrice", "True")
+        Product(f, "컵라면")
+        Same("900|특별", f.TxtPrice.Text & "|" & f.LabDan.Text, "special before multi")
+        Server("UPDATE options SET optvalue = '0' WHERE optname = 'SpecialPriceUse'")
+        Option_Check()
+        Product(f, "컵라면")
+        Same("950|다중", f.TxtPrice.Text & "|" & f.LabDan.Text, "special off: tier, price as stored")
+        Product(f, "생수")
+        Same("1150", f.TxtPrice.Text, "type 1: saleprice 1000 + 150")
+        Server("UPDATE options SET optvalue = '0' WHERE optname = 'DanBase'")
+        Option_Check()
+        Product(f, "생수")
+        Same("750", f.TxtPrice.Text, "DanBase 0: buyprice 600 + 150")
+        Server("UPDATE options SET optvalue = '1' WHERE optname = 'DanBase'")
+        Option_Check()
+        Product(f, "사이다")
+        Same("1512", f.TxtPrice.Text, "type 2: 84% of 1800")
+        Server("UPDATE options SET optvalue = '-1' WHERE optname = 'TypeWonRnd'")
+        For Each t As String() In {New String() {"1", "1510"}, New String() {"2", "1520"}, New String() {"3", "1510"}}
+            Server("UPDATE options SET optvalue = '" & t(0) & "' WHERE optname = 'TypeWon'")
+            Option_Check()
+            Product(f, "사이다")
+            Same(t(1), f.TxtPrice.Text, "TypeWon " & t(0))
+        Next
+        f.i_cbWhere.SelectedIndex = 1
+        Customer(f, "한빛")
+        Product(f, "컵라면")
+        Same("700|다중", f.TxtPrice.Text & "|" & f.LabDan.Text, "purchase tier (part 0)")
+    End Sub
+
+    Public Sub SendFormat_SaleAndPurchaseLines_OrderWithItsDates()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "미래")
+        Product(f, "사이다")
+        f.TxtBoxQnt.Text = "1"
+        f.txtQty.Text = "2"
+        f.TxtDC.Text = "100"
+        f.BtnSave.PerformClick()
+        f.BtnSend2.PerformClick()
+        Same("s" & String.Join(vbTab, Format(Now, "yyyy-MM-dd"), "3001", "P003", "사이다", "1.5L", "1", "2", "14", "1800", "100", "25100", "1", "01", "01") & vbCr, _
+             Server("SELECT dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, dc, total, scode, charge, regucode FROM sale", 14))
+        f.i_cbWhere.SelectedIndex = 1
+        Customer(f, "한빛")
+        Line(f, "컵라면", "4")
+        f.BtnSend2.PerformClick()
+        Same("s1001" & vbTab & "P001" & vbTab & "4" & vbTab & "750" & vbCr, Server("SELECT ccode, pcode, qnt, price FROM buy", 4))
+
+        f.i_cbWhere.SelectedIndex = 0
+        Customer(f, "미래")
+        Dim pick As Reflection.FieldInfo = GetType(FrmInput).GetField("m_picker1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        CType(pick.GetValue(f), DateTimePicker).Value = New Date(2024, 3, 4)
+        pick = GetType(FrmInput).GetField("m_picker2", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        CType(pick.GetValue(f), DateTimePicker).Value = New Date(2024, 3, 9)
+        Line(f, "생수", "2")
+        Line(f, "사이다", "1")
+        f.BtnSend2.PerformClick()
+        Same("s2024-03-04" & vbTab & "2024-03-09" & vbTab & "3001" & vbTab & "1" & vbTab & "생수" & vbTab & "2L" & vbCr & _
+             "2024-03-04" & vbTab & "2024-03-09" & vbTab & "3001" & vbTab & "2" & vbTab & "사이다" & vbTab & "1.5L" & vbCr, _
+             Server("SELECT m.orddate, m.deldate, m.ccode, d.seq, d.pname, d.pnorm FROM ordbook_m m, ordbook_d d WHERE m.ordno = d.ordno ORDER BY d.seq", 6))
+    End Sub
+
+    Public Sub ServerDown_SendKeepsTheSlip_CustomerSearchSaysSo()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "미래")
+        Line(f, "사이다", "2")
+        StopServer()
+        f.BtnSend2.PerformClick()
+        Same("전송에 실패하였습니다.", Messages.Last())
+        Same(1, Rows(f).Rows.Count, "the slip is kept")
+        Same("3001", f.txtCcode.Text)
+        Messages.Clear()
+        Customer(f, "행복")
+        Same("전송데이타에 문제가 발생했습니다.", Messages.First())
+        Same("3001", f.txtCcode.Text, "no customer taken from the error")
+    End Sub
+
+    Public Sub Receipt_ByPrinterOption_AndPageCount()
+        Dim f As FrmInput = Open(2, "Printer", "1", "PrintPageNum", "2")
+        File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
+        Customer(f, "행복")
+        Line(f, "사이다", "2")
+        f.BtnPnt2.PerformClick()
+        Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
+        Same(2, (sPrint.Length - sPrint.Replace("판매합계", "").Length) \ 4, "two pages: " & sPrint)
+        Check(sPrint.Contains("사업자  NO: 123-45-67890"), sPrint)
+        File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
+        SetOption("Printer", "2")
+        SetOption("PrintPageNum", "1")
+        Customer(f, "행복")
+        Line(f, "사이다", "2")
+        f.BtnPnt2.PerformClick()
+        sPrint = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
+        Check(sPrint.Contains("소계(품목수량: 1건):"), sPrint)
+        Same("s2", Server("SELECT COUNT(*) FROM sale").TrimEnd(CChar(vbCr)), "each print then sent")
+    End Sub
+
 End Class
