@@ -65,6 +65,12 @@ Public Class InputTests
     Public Sub Job1_Where_SetsLayoutAndPriceColumn_BuyRefusedWithBuyPriceHide()
         Dim f As FrmInput = Open(0)
         Check(f.cbDate.Visible AndAlso Not f.cbStorage.Visible AndAlso Not f.TxtDC.Visible AndAlso Not f.btnPrice.Visible, "주문 layout")
+        Customer(f, "미래")
+        Product(f, "컵라면")
+        Same("1000", f.TxtPrice.Text, "수주 takes saleprice")
+        f.cbDate.SelectedIndex = 1
+        Product(f, "컵라면")
+        Same("750", f.TxtPrice.Text, "발주 takes buyprice")
         f.i_cbWhere.SelectedIndex = 1
         Check(Not f.cbDate.Visible AndAlso f.cbStorage.Visible AndAlso f.TxtDC.Visible AndAlso Not f.btnPrice.Visible, "매입 layout")
         Customer(f, "한빛")
@@ -348,7 +354,7 @@ Public Class InputTests
         Line(f, "생수", "3", "1")
         Same(3, Rows(f).Rows.Count, "option on: merged")
         Same("3|3|21", Cell(f, 2, 3) & "|" & Cell(f, 2, 4) & "|" & Cell(f, 2, 5), "3 boxes of 6 + 3")
-        Same("0", Cell(f, 0, 3) & "", "first 사이다 line untouched")
+        Same("2", Cell(f, 0, 4), "first 사이다 line untouched")
     End Sub
 
     Public Sub StockCheck_ForSalesWithTheOption_BoxesCountedInPieces()
