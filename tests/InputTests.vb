@@ -1,6 +1,8 @@
 ' FrmInput (주문/매입/매출 등록) as FrmMain opens it: each job a user does on it, then the rules
 ' those jobs rest on (merge, stock check, discount kinds, special and multi price, the send format).
 Public Class InputTests
+    ' Today's slips only; the sample data holds older ones.
+    Private Shared ReadOnly TODAY As String = " WHERE dealdate = '" & Format(Now, "yyyy-MM-dd") & "'"
 
     Private Const Head As String = "t" & vbTab & "01" & vbTab & "002" & vbTab
 
@@ -234,7 +236,7 @@ Public Class InputTests
         Same(0, Rows(f).Rows.Count, "cleared")
         Same("", f.txtCcode.Text)
         Same("s2001" & vbTab & "P003" & vbTab & "2" & vbTab & "1800" & vbCr & "2001" & vbTab & "P004" & vbTab & "7" & vbTab & "1000" & vbCr, _
-             Server("SELECT ccode, pcode, qnt, price FROM sale ORDER BY code", 4))
+             Server("SELECT ccode, pcode, qnt, price FROM sale" & TODAY & " ORDER BY code", 4))
 
         f.i_cbWhere.SelectedIndex = 0
         Customer(f, "행복")
@@ -254,7 +256,7 @@ Public Class InputTests
         Check(sPrint.Contains("누적포인트: " & "1,200".PadLeft(20)), "points of the picked customer: " & sPrint)
         Check(sPrint.Contains("3,600"), sPrint)
         Same("전송 완료 되었습니다", Messages.Last())
-        Same("s1", Server("SELECT COUNT(*) FROM sale") .TrimEnd(CChar(vbCr)))
+        Same("s1", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
     End Sub
 
     Public Sub Job7_Return_BringsTheSlipBackNegatedAndDatedToday_CancelLeavesIt()
@@ -262,7 +264,7 @@ Public Class InputTests
         Customer(f, "행복")
         Line(f, "사이다", "2", "1")
         f.BtnSend2.PerformClick()
-        Dim sNo As String = Server("SELECT deallistno FROM sale").Substring(1).TrimEnd(CChar(vbCr))
+        Dim sNo As String = Server("SELECT deallistno FROM sale" & TODAY).Substring(1).TrimEnd(CChar(vbCr))
         Customer(f, "미래")
         Line(f, "생수", "1")
         WhenShown("FrmCancle", Sub(c)
@@ -444,7 +446,7 @@ Public Class InputTests
         f.BtnSave.PerformClick()
         f.BtnSend2.PerformClick()
         Same("s" & String.Join(vbTab, Format(Now, "yyyy-MM-dd"), "3001", "P003", "사이다", "1.5L", "1", "2", "14", "1800", "100", "25100", "1", "01", "01") & vbCr, _
-             Server("SELECT dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, dc, total, scode, charge, regucode FROM sale", 14))
+             Server("SELECT dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, dc, total, scode, charge, regucode FROM sale" & TODAY, 14))
         f.i_cbWhere.SelectedIndex = 1
         Customer(f, "한빛")
         Line(f, "컵라면", "4")
@@ -497,7 +499,7 @@ Public Class InputTests
         f.BtnPnt2.PerformClick()
         sPrint = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("소계(품목수량: 1건):"), sPrint)
-        Same("s2", Server("SELECT COUNT(*) FROM sale").TrimEnd(CChar(vbCr)), "each print then sent")
+        Same("s2", Server("SELECT COUNT(*) FROM sale" & TODAY).TrimEnd(CChar(vbCr)), "each print then sent")
     End Sub
 
 End Class
