@@ -115,7 +115,7 @@ Public Class InputTests
         Customer(f, "행복")
         Product(f, "")
         Check(f.pnlProduct.Visible, "pick list for several")
-        Same(5, CType(f.DGProduct.DataSource, DataTable).Rows.Count, "products")
+        Same(6, CType(f.DGProduct.DataSource, DataTable).Rows.Count, "products")
         f.DGProduct.CurrentCell = New DataGridCell(2, 0)
         CallHidden(f, "DGProduct_Click", f.DGProduct, EventArgs.Empty)
         Same("P003", f.txtPCode.Text, "picked")

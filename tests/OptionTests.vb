@@ -38,7 +38,7 @@ Public Class OptionTests
         Same("1 본창고", OpenForm(Of FrmSilsa)().CmbStore.Text, "chosen store preselected")
     End Sub
 
-    Public Sub PrintPanel_SavesAndShowsAgain()
+    Public Sub PrintPanel_SavesShowsAgainAndPrintsTheTitleOnEachCopy()
         Dim menu As FrmMain = LoginToMain()
         Dim f As FrmOption = OpenOptions(menu)
         CallHidden(f, "btnPritenOpt_Click", f.btnPritenOpt, EventArgs.Empty)
@@ -51,6 +51,18 @@ Public Class OptionTests
         f = Reopen(menu, f)
         Same(2, f.CmbPrintNum.SelectedIndex)
         Same("거래명세서", f.txtPrintTitle.Text)
+
+        menu.BtnSale.PerformClick()
+        Dim input As FrmInput = OpenForm(Of FrmInput)()
+        input.txtCName.Text = "행복"
+        CallHidden(input, "txtCName_KeyDown", input.txtCName, New KeyEventArgs(Keys.Enter))
+        input.txtPName.Text = "사이다"
+        CallHidden(input, "txtPName_KeyDown", input.txtPName, New KeyEventArgs(Keys.Enter))
+        input.BtnSave2.PerformClick()
+        File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
+        input.BtnPnt2.PerformClick()
+        Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
+        Same(2, Split(sPrint, "거래명세서").Length - 1, "the title on each of two copies")
     End Sub
 
     Public Sub EtcPanel_NumberPadOpensForTheQuantity()

@@ -16,11 +16,11 @@ INSERT INTO storehouse (code, name, classcode) VALUES (2, '차량창고', 'A');
 INSERT INTO local_user (code, loginid, loginpwd, name, hpno, ocode, def_scode, pdakey, pdause)
 VALUES ('01', 'DEMO', '1234', '김영업', '010-1234-5678', 1, 1, 'PDA01', 1);
 
--- 거래처 (part '0' 매입, '1' 매출, '2' 매입+매출)
+-- 거래처 (part '0' 매입, '1' 매출, '2' 매입+매출; 대한물산만 다른 담당자 02)
 INSERT INTO customer (code, compname, ceoname, addr1, addr2, telno1, part, ocode, custshare, charge, curn_baln_buy, curn_baln_sale, curnpoint, multypriceno)
 VALUES ('1001', '한빛식품', '박공급', '경기도 수원시 팔달구 1', '', '031-111-2222', '0', 1, 0, '01', 120000, 0, 0, 0);
 INSERT INTO customer (code, compname, ceoname, addr1, addr2, telno1, part, ocode, custshare, charge, curn_baln_buy, curn_baln_sale, curnpoint, multypriceno)
-VALUES ('1002', '대한물산', '최물산', '인천광역시 남동구 2', '', '032-222-3333', '0', 1, 0, '01', 0, 0, 0, 0);
+VALUES ('1002', '대한물산', '최물산', '인천광역시 남동구 2', '', '032-222-3333', '0', 1, 0, '02', 0, 0, 0, 0);
 INSERT INTO customer (code, compname, ceoname, addr1, addr2, telno1, part, ocode, custshare, charge, curn_baln_buy, curn_baln_sale, curnpoint, multypriceno)
 VALUES ('2001', '행복마트', '정행복', '서울특별시 마포구 3', '1층', '02-333-4444', '1', 1, 0, '01', 0, 150000, 1200, 0);
 INSERT INTO customer (code, compname, ceoname, addr1, addr2, telno1, part, ocode, custshare, charge, curn_baln_buy, curn_baln_sale, curnpoint, multypriceno)
@@ -39,6 +39,8 @@ INSERT INTO product_m (code, name, norm, classcode, bcode, bcode2, packqnt, ccod
 VALUES ('P004', '생수', '2L', 'A', '8800000000041', '8800000000042', 6, '1002', 0, 1);
 INSERT INTO product_m (code, name, norm, classcode, bcode, bcode2, packqnt, ccode, hidden, bmanage)
 VALUES ('P005', '초코과자', '12개입', 'A', '8800000000051', '8800000000052', 8, '', 0, 1);
+INSERT INTO product_m (code, name, norm, classcode, bcode, bcode2, packqnt, ccode, hidden, bmanage)
+VALUES ('P006', '사탕', '100g', 'A', '8800000000061', '8800000000062', 10, '', 0, 1);
 
 -- 사업장 1의 단가
 INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P001', 1, 1000, 750, 1000);
@@ -46,8 +48,9 @@ INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P0
 INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P003', 1, 1800, 1350, 1800);
 INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P004', 1, 1000, 600, 1000);
 INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P005', 1, 4500, 3200, 4500);
+INSERT INTO product_d (pcode, ocode, baseprice, buyprice, saleprice) VALUES ('P006', 1, 2000, 1400, 2000);
 
--- 현재고 (두 창고)
+-- 현재고 (두 창고; 사탕은 본창고에 재고 없음)
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 1, 'P001', 240);
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 1, 'P002', 100);
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 1, 'P003', 60);
@@ -58,6 +61,8 @@ INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 2, 'P002', 20);
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 2, 'P003', 12);
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 2, 'P004', 0);
 INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 2, 'P005', 8);
+INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 1, 'P006', 0);
+INSERT INTO invn_real (ocode, scode, pcode, qnt) VALUES (1, 2, 'P006', 10);
 
 -- 특별단가: 행복마트의 컵라면
 INSERT INTO special_price (ccode, pcode, amount) VALUES ('2001', 'P001', 900);
