@@ -26,7 +26,6 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeConnection
-        Implements IDisposable
         Friend ReadOnly Inner As SqliteConnection
         Private ReadOnly m_sPath As String
 
@@ -53,10 +52,6 @@ Namespace System.Data.SqlServerCe
         Public Function CreateCommand() As SqlCeCommand
             Return New SqlCeCommand(Me)
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Inner.Dispose()
-        End Sub
     End Class
 
     Public Class SqlCeCommand
@@ -118,7 +113,6 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeDataReader
-        Implements IDisposable
         Private ReadOnly m_Inner As SqliteDataReader
 
         Friend Sub New(ByVal reader As SqliteDataReader)
@@ -143,10 +137,6 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Close()
             m_Inner.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            m_Inner.Dispose()
         End Sub
     End Class
 

@@ -5,11 +5,16 @@ Public Class FrmMain
         Cursor.Current = Cursors.Default
     End Sub
 
+    '저장된 옵션을 적용한 뒤 화면을 연다
+    Private Sub OpenScreen(ByVal frm As Form)
+        Option_Check()
+        frm.Show()
+    End Sub
+
     '주문/매입/매출 등록: FrmInput 을 열고 구분을 선택
     Private Sub OpenInput(ByVal nWhere As Integer)
-        Option_Check()
         Dim frm As New FrmInput
-        frm.Show()
+        OpenScreen(frm)
         frm.i_cbWhere.SelectedIndex = nWhere
     End Sub
 
@@ -26,21 +31,15 @@ Public Class FrmMain
     End Sub
 
     Private Sub BtnTrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTrade.Click
-        Option_Check()
-        Dim frm As New FrmTrade
-        frm.Show()
+        OpenScreen(New FrmTrade)
     End Sub
 
     Private Sub BtnSilsa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSilsa.Click
-        Option_Check()
-        Dim frm As New FrmSilsa
-        frm.Show()
+        OpenScreen(New FrmSilsa)
     End Sub
 
     Private Sub BtnOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOption.Click
-        Option_Check()
-        Dim frm As New FrmOption
-        frm.Show()
+        OpenScreen(New FrmOption)
     End Sub
 
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click

@@ -107,24 +107,26 @@ Partial Public Class FrmOption
         If nIndex < cmb.Items.Count Then cmb.SelectedIndex = nIndex
     End Sub
 
+    '옵션 화면 위에 패널을 보인다
+    Private Sub ShowPanel(ByVal pnl As Panel)
+        pnl.Location = New Point(0, 0)
+        pnl.Visible = True
+    End Sub
+
     Private Sub btnBuySellOpt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuySellOpt.Click
-        pnlBuySell.Location = New Point(0, 0)
-        pnlBuySell.Visible = True
+        ShowPanel(pnlBuySell)
     End Sub
 
     Private Sub btnPritenOpt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPritenOpt.Click
-        pnlPrint.Location = New Point(0, 0)
-        pnlPrint.Visible = True
+        ShowPanel(pnlPrint)
     End Sub
 
     Private Sub btnEtcOpt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEtcOpt.Click
-        pnlEtcOpt.Location = New Point(0, 0)
-        pnlEtcOpt.Visible = True
+        ShowPanel(pnlEtcOpt)
     End Sub
 
     Private Sub BtnOptCard_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOptCard.Click
-        PnlOptionCard.Location = New Point(0, 0)
-        PnlOptionCard.Visible = True
+        ShowPanel(PnlOptionCard)
     End Sub
 
     Private Sub btnOptionClose1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOptionClose1.Click, btnOptionClose12.Click

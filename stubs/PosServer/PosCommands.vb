@@ -93,12 +93,7 @@ Module PosCommands
 
     Private Function FieldText(ByVal v As Object) As String
         If v Is Nothing OrElse TypeOf v Is DBNull Then Return ""
-        If TypeOf v Is Double OrElse TypeOf v Is Single OrElse TypeOf v Is Decimal Then
-            Return NumberText(Convert.ToDouble(v, INV))
-        End If
-        If TypeOf v Is Boolean Then Return If(CBool(v), "1", "0")
-        If TypeOf v Is Byte() Then Return ""
-        If TypeOf v Is DateTime Then Return CDate(v).ToString("yyyy-MM-dd", INV)
+        If TypeOf v Is Double Then Return NumberText(CDbl(v))
         If TypeOf v Is IFormattable Then Return DirectCast(v, IFormattable).ToString(Nothing, INV)
         ' TAB과 CR은 응답의 구분 기호이므로 글자 안에서는 공백으로 바꾼다.
         Return v.ToString().Replace(ChrW(9), " ").Replace(ChrW(13), " ").Replace(ChrW(10), " ")
