@@ -337,6 +337,12 @@ Public Class InputTests
         Check(f.IsDisposed, "닫기 closes")
     End Sub
 
+    Public Sub Job10_Screen_ShowsTheWholeLayout_ReturnButtonInside()
+        Dim f As FrmInput = Open(2)
+        Dim r As Rectangle = f.RectangleToClient(f.BtnCancle.RectangleToScreen(f.BtnCancle.ClientRectangle))
+        Check(f.ClientRectangle.Contains(r), "반품 " & r.ToString() & " inside " & f.ClientRectangle.ToString())
+    End Sub
+
     ' ---------------------------------------------------------------- rules
 
     ''' <summary>Sets an option as FrmOption saves it and loads the options as FrmMain does.</summary>

@@ -282,11 +282,11 @@ Module ModMain
         End Try
     End Function
 
-    '각 화면 Load 공통 설정 (단말기 화면 240x320)
+    '각 화면 Load 공통 설정 (단말기 화면 240x320: 메뉴 아래 240x294)
     Public Sub FormInit(ByVal frm As Form)
         Cursor.Current = Cursors.WaitCursor
         frm.Location = New Point(0, 0)
-        frm.Size = New Size(240, 320)
+        frm.ClientSize = New Size(240, 294)
     End Sub
 
     '금액 -> "1,234"
