@@ -214,6 +214,34 @@ Public Class InputTests
         Same("B", f.BtnBig.Text)
     End Sub
 
+    Public Sub Job4_NumberPad_OneTapOpensItOnce_TheLineSavesWithItsValue()
+        Dim f As FrmInput = Open(2, "KeyNumView", "True")
+        Customer(f, "행복")
+        Product(f, "사이다")
+        Dim opened As Integer
+        Dim pad As Action(Of Form) = Nothing
+        pad = Sub(n) ' 15 and 확인 the first time, 9 and closed without 확인 the next
+                  opened += 1
+                  WhenShown("FrmNum", pad)
+                  CType(n, FrmNum).TxtNum.Text = If(opened = 1, "15", "9")
+                  If opened = 1 Then CType(n, FrmNum).BtnOK.PerformClick() Else n.Close()
+              End Sub
+        WhenShown("FrmNum", pad)
+        ' A tap as Mono gets it: WM_LBUTTONDOWN into the text box.
+        Dim tap As Action = Sub() CallHidden(f.txtQty, "WndProc", Message.Create(f.txtQty.Handle, &H201, New IntPtr(1), IntPtr.Zero))
+        tap()
+        Pump()
+        Same(1, opened, "one tap, one pad")
+        Same("15", f.txtQty.Text)
+        Check(Not f.txtQty.Capture, "the field lets the mouse go")
+        tap()
+        Pump()
+        Same(2, opened, "the next tap opens it again")
+        Same("15", f.txtQty.Text, "closed without 확인")
+        f.BtnSave2.PerformClick()
+        Same("15", Cell(f, 0, 4))
+    End Sub
+
     Public Sub Job4_MoreThanFiftyLines_AreRefused()
         Dim f As FrmInput = Open(2)
         Customer(f, "행복")

@@ -644,8 +644,8 @@ Partial Public Class FrmInput
 
         If KeyNumView_Opt = True Then       '10.6.24 숫자판 설정사용
             ' When g_bNumView is False the number pad is skipped once, but txtQty still takes
-            ' whatever is in g_sNum. The flag is then re-armed. Focus moves to DGTrade so that
-            ' returning to txtQty does not reopen the pad straight away.
+            ' whatever is in g_sNum. The flag is then re-armed. Focus moves to DGTrade so that the
+            ' next tap on txtQty opens the pad again.
             If g_bNumView Then
                 g_sNum = txtQty.Text
                 FrmNum.ShowDialog()
