@@ -27,7 +27,7 @@ Namespace Bluebird.BIP.Printer
         End Sub
 
         Public Sub WaitUntilPrintEnd()
-            m_Out.Flush()
+            If m_Out IsNot Nothing Then m_Out.Flush()
         End Sub
 
         Public Sub Close()

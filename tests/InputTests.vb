@@ -249,12 +249,16 @@ Public Class InputTests
         Dim f As FrmInput = Open(2, "Printer", "0", "PrintPageNum", "1")
         File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
         Customer(f, "행복")
-        Line(f, "사이다", "2")
+        Product(f, "사이다")
+        f.txtQty.Text = "2"
+        f.TxtDC.Text = "100"
+        f.BtnSave.PerformClick()
         f.BtnPnt2.PerformClick()
         Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("공급받는자: 행복마트"), sPrint)
         Check(sPrint.Contains("누적포인트: " & "1,200".PadLeft(20)), "points of the picked customer: " & sPrint)
-        Check(sPrint.Contains("3,600"), sPrint)
+        Check(sPrint.Contains("2".PadLeft(5) & "3,500".PadLeft(10) & vbCrLf) AndAlso sPrint.Contains("합계: " & "3,500".PadLeft(10)) _
+              AndAlso sPrint.Contains("현  미수액: " & "153,500".PadLeft(20)), "2 x 1800 - 100, balance 150,000: " & sPrint)
         Same("전송 완료 되었습니다", Messages.Last())
         Same("s1", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
     End Sub
@@ -262,7 +266,11 @@ Public Class InputTests
     Public Sub Job7_Return_BringsTheSlipBackNegatedAndDatedToday_CancelLeavesIt()
         Dim f As FrmInput = Open(2)
         Customer(f, "행복")
-        Line(f, "사이다", "2", "1")
+        Product(f, "사이다")
+        f.TxtBoxQnt.Text = "1"
+        f.txtQty.Text = "2"
+        f.TxtDC.Text = "100"
+        f.BtnSave.PerformClick()
         f.BtnSend2.PerformClick()
         Dim sNo As String = Server("SELECT deallistno FROM sale" & TODAY).Substring(1).TrimEnd(CChar(vbCr))
         Customer(f, "미래")
@@ -280,9 +288,12 @@ Public Class InputTests
                                End Sub)
         f.BtnCancle.PerformClick()
         Same(2, Rows(f).Rows.Count, "the slip's line added")
-        Same("사이다|-1|-2|-14|1800|" & Format(Now, "yyyy-MM-dd") & "|2001|P003", _
-             String.Join("|", Cell(f, 1, 1), Cell(f, 1, 3), Cell(f, 1, 4), Cell(f, 1, 5), Cell(f, 1, 6), Cell(f, 1, 8), Cell(f, 1, 9), Cell(f, 1, 10)))
+        Same("사이다|-1|-2|-14|1800|" & Format(Now, "yyyy-MM-dd") & "|2001|P003|-100", _
+             String.Join("|", Cell(f, 1, 1), Cell(f, 1, 3), Cell(f, 1, 4), Cell(f, 1, 5), Cell(f, 1, 6), Cell(f, 1, 8), Cell(f, 1, 9), Cell(f, 1, 10), Cell(f, 1, 11)))
         Same("2001", f.txtCcode.Text)
+        Same("-24,100", f.TxtTotal.Text, "1,000 for 생수 less the 25,100 of the sale")
+        f.BtnSend2.PerformClick()
+        Same("s0" & vbTab & "0" & vbTab & "0" & vbCr, Server("SELECT SUM(qnt), SUM(dc), SUM(total) FROM sale" & TODAY & " AND pcode = 'P003'", 3), "sale and return cancel")
     End Sub
 
     Public Sub Job8_CardPayment_NeedsCustomerAndLines_FillsTheLocalSaleAndStartsCardSettle()
@@ -482,8 +493,10 @@ Public Class InputTests
         Same("3001", f.txtCcode.Text, "no customer taken from the error")
     End Sub
 
-    Public Sub Receipt_ByPrinterOption_AndPageCount()
+    Public Sub Receipt_ByPrinterOption_AndPageCount_EmptySlipGoesOn()
         Dim f As FrmInput = Open(2, "Printer", "1", "PrintPageNum", "2")
+        f.BtnPnt2.PerformClick()
+        Same("전송 데이타가 없습니다.", Messages.Last(), "an empty slip: the program goes on")
         File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
         Customer(f, "행복")
         Line(f, "사이다", "2")

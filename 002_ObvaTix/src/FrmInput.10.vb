@@ -396,8 +396,8 @@ Partial Public Class FrmInput
                     currData(0) = IIf(IsDBNull(columns(0)), "", columns(0))
                     currData(1) = IIf(IsDBNull(columns(1)), "", columns(1))
                     currData(2) = IIf(IsDBNull(columns(2)), "", columns(2))
-                    ' Quantities are negated so the reloaded cancelled slip enters as a reversal,
-                    ' e.g. 3 boxes read back become -3.
+                    ' Quantities and the discount are negated so the reloaded cancelled slip enters
+                    ' as a reversal, e.g. 3 boxes read back become -3.
                     currData(3) = -Val(columns(3))
                     currData(4) = -Val(columns(4))
                     currData(5) = -Val(columns(5))
@@ -407,7 +407,7 @@ Partial Public Class FrmInput
                     currData(8) = Format(Now(), "yyyy-MM-dd")
                     currData(9) = IIf(IsDBNull(columns(9)), "", columns(9))
                     currData(COL_E상품코드) = IIf(IsDBNull(columns(COL_E상품코드)), "", columns(COL_E상품코드))
-                    currData(COL_E할일액_수발주구분) = IIf(IsDBNull(columns(COL_E할일액_수발주구분)), "", columns(COL_E할일액_수발주구분))
+                    currData(COL_E할일액_수발주구분) = -Val(columns(COL_E할일액_수발주구분))
                     currData(COL_E바코드) = IIf(IsDBNull(columns(COL_E바코드)), "", columns(COL_E바코드))
                     currData(COL_E특별단가적용) = "0"
                     ' With several rows, the customer fields end up holding the last row's values.

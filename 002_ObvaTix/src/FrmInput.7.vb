@@ -162,8 +162,9 @@ Partial Public Class FrmInput
                 tmpStr = IIf(Trim(DGTrade(i, 5).ToString) = "", "1", DGTrade(i, 5).ToString)
                 s_sql = Trim(DGTrade(i, 6).ToString)
 
-                ' Line amount is quantity times unit price, e.g. 3 × 500 = 1,500.
-                i_sprice = Format(CDbl(tmpStr) * CDbl(s_sql), "#,##0")
+                ' Line amount is quantity times unit price less the line's discount, e.g.
+                ' 3 × 500 − 100 = 1,400; in orders column 11 holds the 수주/발주 flag instead.
+                i_sprice = Format(CDbl(tmpStr) * CDbl(s_sql) - IIf(m_eBSG = enmBuySellGubun.BSG_주문, 0, Val(DGTrade(i, COL_E할일액_수발주구분).ToString)), "#,##0")
                 dSum_sprice = dSum_sprice + i_sprice
                 dTotgeaek = dTotgeaek + Val(tmpStr)
                 '소계    
