@@ -224,6 +224,17 @@ Public Class InputTests
         Check(Messages.Last().StartsWith("한번에 처리 할 수 있는 내역은 50건"), Messages.LastOrDefault())
     End Sub
 
+    Public Sub Job4_CellAfterTheLastLine_LeavesTheLines()
+        Dim f As FrmInput = Open(2)
+        Customer(f, "행복")
+        Line(f, "사이다", "2")
+        Line(f, "생수", "1")
+        f.DGTrade.CurrentCell = New DataGridCell(2, 1)
+        Pump()
+        Same(2, Rows(f).Rows.Count, "lines kept")
+        Same("사이다 2 생수 1", Cell(f, 0, 1) & " " & Cell(f, 0, 5) & " " & Cell(f, 1, 1) & " " & Cell(f, 1, 5))
+    End Sub
+
     Public Sub Job5_Send_StoresTheSlipAndClears_EmptySaysSo()
         Dim f As FrmInput = Open(2)
         f.BtnSend2.PerformClick()

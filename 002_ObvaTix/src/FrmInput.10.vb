@@ -225,7 +225,9 @@ Partial Public Class FrmInput
 		nRow = DGTrade.CurrentCell.RowNumber
 		nCol = DGTrade.CurrentCell.ColumnNumber
 
-		If nRow > -1 Then
+		' A row past Traderdt's last line is the desktop grid's new-row line (hiding it with the view's
+		' AllowNew = False makes Mono's DataGrid drop the first line added), so it is left alone.
+		If nRow > -1 And nRow < Traderdt.Rows.Count Then
 			sScusTomCode = DGTrade.Item(nRow, COL_E상품코드)
 			dSum = Val(DGTrade.Item(nRow, 4))
 

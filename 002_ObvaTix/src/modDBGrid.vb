@@ -44,6 +44,7 @@ Friend Module modDBGrid
                 Next
                 dt.Rows.Add(Row)
             Next
+            dt.DefaultView.AllowNew = False
             dbGrid.DataSource = dt
 
             DG_Degign(dbGrid)
