@@ -259,7 +259,9 @@ Public Class InputTests
         Line(f, "생수", "1")
         f.DGTrade.CurrentCell = New DataGridCell(2, 1)
         Pump()
-        Same(2, Rows(f).Rows.Count, "lines kept")
+        Answers.Enqueue(DialogResult.Yes)
+        f.BtnDel.PerformClick()
+        Same(2, Rows(f).Rows.Count, "lines kept, 삭제 on the new-row line too")
         Same("사이다 2 생수 1", Cell(f, 0, 1) & " " & Cell(f, 0, 5) & " " & Cell(f, 1, 1) & " " & Cell(f, 1, 5))
     End Sub
 

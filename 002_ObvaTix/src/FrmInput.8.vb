@@ -32,10 +32,11 @@ Partial Public Class FrmInput
         End If
 
 
-        If DGTrade.VisibleRowCount > 0 Then
+        If DGTrade.CurrentCell.RowNumber < Traderdt.Rows.Count Then
 
             ' The row index comes from the grid's current cell, so this relies on the grid rows
-            ' being in the same order as the Trader table.
+            ' being in the same order as the Trader table; the desktop grid's new-row line past
+            ' the last line has nothing to delete.
             dataset.tables("Trader").rows(DGTrade.CurrentCell.RowNumber).delete()
 
 
