@@ -46,11 +46,12 @@ Public Class InputTests
         CallHidden(f, "txtPName_KeyDown", f.txtPName, New KeyEventArgs(Keys.Enter))
     End Sub
 
-    ''' <summary>Customer, product and quantity, then 저장.</summary>
-    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "")
+    ''' <summary>Product, quantity and discount, then 저장.</summary>
+    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "", Optional ByVal dc As String = "")
         Product(f, name)
         f.TxtBoxQnt.Text = boxes
         f.txtQty.Text = qty
+        f.TxtDC.Text = dc
         f.BtnSave2.PerformClick()
     End Sub
 
@@ -290,10 +291,7 @@ Public Class InputTests
         Dim f As FrmInput = Open(2, "Printer", "0", "PrintPageNum", "1")
         File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
         Customer(f, "행복")
-        Product(f, "사이다")
-        f.txtQty.Text = "2"
-        f.TxtDC.Text = "100"
-        f.BtnSave.PerformClick()
+        Line(f, "사이다", "2", "", "100")
         f.BtnPnt2.PerformClick()
         Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("공급받는자: 행복마트"), sPrint)
@@ -307,11 +305,7 @@ Public Class InputTests
     Public Sub Job7_Return_BringsTheSlipBackNegatedAndDatedToday_CancelLeavesIt()
         Dim f As FrmInput = Open(2)
         Customer(f, "행복")
-        Product(f, "사이다")
-        f.TxtBoxQnt.Text = "1"
-        f.txtQty.Text = "2"
-        f.TxtDC.Text = "100"
-        f.BtnSave.PerformClick()
+        Line(f, "사이다", "2", "1", "100")
         f.BtnSend2.PerformClick()
         Dim sNo As String = Server("SELECT deallistno FROM sale" & TODAY).Substring(1).TrimEnd(CChar(vbCr))
         Customer(f, "미래")
@@ -439,17 +433,11 @@ Public Class InputTests
     Public Sub DiscountKinds_AsTypedOrPerPiece()
         Dim f As FrmInput = Open(2)
         Customer(f, "미래")
-        Product(f, "사이다")
-        f.txtQty.Text = "3"
-        f.TxtDC.Text = "100"
-        f.BtnSave.PerformClick()
+        Line(f, "사이다", "3", "", "100")
         Same("100", Cell(f, 0, 11), "kind 0: as typed")
         Same("5,300", f.TxtTotal.Text, "3 x 1800 - 100")
         SetOption("DCKind", "1")
-        Product(f, "사이다")
-        f.txtQty.Text = "3"
-        f.TxtDC.Text = "100"
-        f.BtnSave.PerformClick()
+        Line(f, "사이다", "3", "", "100")
         Same("300", Cell(f, 1, 11), "kind 1: per piece")
         Same("10,400", f.TxtTotal.Text, "5300 + 5400 - 300")
     End Sub
@@ -497,11 +485,7 @@ Public Class InputTests
     Public Sub SendFormat_SaleAndPurchaseLines_OrderWithItsDates()
         Dim f As FrmInput = Open(2)
         Customer(f, "미래")
-        Product(f, "사이다")
-        f.TxtBoxQnt.Text = "1"
-        f.txtQty.Text = "2"
-        f.TxtDC.Text = "100"
-        f.BtnSave.PerformClick()
+        Line(f, "사이다", "2", "1", "100")
         f.BtnSend2.PerformClick()
         Same("s" & String.Join(vbTab, Format(Now, "yyyy-MM-dd"), "3001", "P003", "사이다", "1.5L", "1", "2", "14", "1800", "100", "25100", "1", "01", "01") & vbCr, _
              Server("SELECT dealdate, ccode, pcode, pname, pnorm, boxqnt, piceqnt, qnt, price, dc, total, scode, charge, regucode FROM sale" & TODAY, 14))
