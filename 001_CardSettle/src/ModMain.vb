@@ -81,6 +81,7 @@ Module ModMain
         ' unused.
         Dim incomingDataBuffer(16384) As Byte '길이 16384
         Dim receivedBytes As Integer
+        Dim received As New MemoryStream()
 
         Dim SendBytes As Byte()
         Dim ReceivedValue As String = ""
@@ -96,12 +97,17 @@ Module ModMain
             SendBytes = System.Text.ASCIIEncoding.Default.GetBytes(SendMsg.ToCharArray)
             stream.Write(SendBytes, 0, SendBytes.Length)
 
-            ' A single Read returns whatever has arrived so far, at most 16384 bytes.
+            ' The reply may come in several segments: each Read returns what has arrived so far, at
+            ' most 16384 bytes, so reading goes on until the server closes the connection.
             receivedBytes = stream.Read(incomingDataBuffer, 0, incomingDataBuffer.Length - 1)
+            Do While receivedBytes > 0
+                received.Write(incomingDataBuffer, 0, receivedBytes)
+                receivedBytes = stream.Read(incomingDataBuffer, 0, incomingDataBuffer.Length - 1)
+            Loop
             Try
-                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(incomingDataBuffer, 0, receivedBytes)
+                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(received.ToArray(), 0, received.Length)
             Catch ex As Exception
-                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(incomingDataBuffer, 0, receivedBytes - 1)
+                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(received.ToArray(), 0, received.Length - 1)
             End Try
         Catch ex As Exception
             ' Failures come back as text starting with "e", so callers can tell them from a server
@@ -109,6 +115,7 @@ Module ModMain
             ReceivedValue = "e" & ex.Message
         Finally
             If clientSocket IsNot Nothing Then
+                clientSocket.Close()
                 clientSocket = Nothing
             End If
         End Try
@@ -180,7 +187,7 @@ Module ModMain
 
 
             ' sdr stays Nothing when opening or querying failed, because GetResultSQL_Local
-            ' swallows the error, and the default is returned.
+            ' swallows the error, and the default is returned; the connection is closed either way.
             If sdr IsNot Nothing Then
 
                 If sdr.Read = True Then
@@ -188,8 +195,8 @@ Module ModMain
                 End If
 
                 sdr.Close()
-                conn.Close()
             End If
+            If conn IsNot Nothing Then conn.Close()
         Catch
             GetOptionValue = defaultVal
         End Try
@@ -237,11 +244,13 @@ Module ModMain
             End If
 
             cmd.ExecuteNonQuery()
+            cmd.Dispose()
             cmd = Nothing
 
         Catch ex As Exception
             SQLEXECUTE = False
         Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
             conn.Close()
         End Try
 

@@ -95,10 +95,12 @@ Module modDBFunc
                 conn.Open()
             End If
             cmd.ExecuteNonQuery()
+            cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
             SQLEXECUTE = False
         Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
             conn.Close()
         End Try
     End Function
