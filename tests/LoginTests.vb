@@ -41,13 +41,17 @@ Public Class LoginTests
     End Sub
 
     Public Sub GoodLogin_StoresUserAndOfficeAndOpensTheMenu()
+        FreshLocalDb()
+        ' The reply's status letter also stands inside a field.
+        GetSQLResult("t" & vbTab & "01" & vbTab & "002" & vbTab & "1" & vbCr & "UPDATE local_user SET pdakey = 'pdas01'")
         Dim menu As FrmMain = LoginToMain()
         Check(menu.Visible, "FrmMain shown")
         Same("01", GetOptionValue("로그인직원코드"))
-        Check(GetOptionValue("로그인직원명") <> "", "user name stored")
+        Same("김영업", GetOptionValue("로그인직원명"))
         Same("1", GetOptionValue("로그인직원창고코드"))
         Check(GetOptionValue("로그인사업장명") <> "", "office name stored")
         Same("demo", GetOptionValue("UserLogin"))
+        Same("", GetOptionValue("UserPasswd"), "no password kept without 저장")
     End Sub
 
     Public Sub SaveChecked_KeepsIdAndPasswordForTheNextStart()
@@ -98,21 +102,26 @@ Public Class LoginTests
         web.Prefixes.Add("http://127.0.0.1:" & port & "/")
         web.Start()
         Dim serve As New Threading.Thread(Sub()
-                                              Dim ctx As HttpListenerContext = web.GetContext()
-                                              Dim body() As Byte = System.Text.Encoding.ASCII.GetBytes(New String("C"c, 5000))
-                                              ctx.Response.OutputStream.Write(body, 0, body.Length)
-                                              ctx.Response.Close()
-                                          End Sub)
+                                              For Each sent As Integer In {5000, 2000}
+                                                  Dim ctx As HttpListenerContext = web.GetContext()
+                                                  Dim body() As Byte = System.Text.Encoding.ASCII.GetBytes(New String("C"c, sent))
+                                                  ctx.Response.ContentLength64 = 5000
+                                                  ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                                  If sent < 5000 Then ctx.Response.Abort() Else ctx.Response.Close()
+                                              Next
+                                          End Sub) With {.IsBackground = True}
         serve.Start()
         File.Delete(APP_Path & "/new_synovo.CAB")
         ModDownLoad.DownLoad("http://127.0.0.1:" & port & "/download/new_synovo.CAB")
-        serve.Join()
-        web.Stop()
         Check(g_bInternet, "downloaded")
         Same(CLng(5000), New FileInfo(APP_Path & "/new_synovo.CAB").Length, "package size")
+        ModDownLoad.DownLoad("http://127.0.0.1:" & port & "/download/new_synovo.CAB")
+        serve.Join()
+        web.Stop()
+        Check(Not g_bInternet, "cut off after 2000 of 5000 bytes")
         ModDownLoad.DownLoad("http://127.0.0.1:" & FreePort() & "/download/new_synovo.CAB")
         Check(Not g_bInternet, "unreachable")
-        Same("인터넷 연결을 확인 후 재시도 하세요.", Messages.Single())
+        Same("인터넷 연결을 확인 후 재시도 하세요.|인터넷 연결을 확인 후 재시도 하세요.", String.Join("|", Messages), "cut off, then unreachable")
     End Sub
 
     Public Sub MainMenu_OpensEachScreen()

@@ -19,6 +19,7 @@ Public Class FrmLogin
             If blnDupRun = True Then
                 MsgBox("프로그램이 실행중입니다")
                 Application.Exit()
+                Exit Sub
             End If
 
             Me.Width = 244
@@ -42,6 +43,7 @@ Public Class FrmLogin
             Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
             Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub Load_UserLogin()
@@ -104,6 +106,7 @@ Public Class FrmLogin
 
             If SQLEXECUTE(stQuery) = False Then
                 MessageBox.Show("저장에 실패했습니다")
+                sw.Close()
                 Exit Sub
             End If
 
@@ -123,6 +126,7 @@ Public Class FrmLogin
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             If Len(Trim(txtUserID.Text)) = 0 Then
+                System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 MessageBox.Show("회원아이디를 입력해 주십시요")
                 Exit Sub
             End If
@@ -147,7 +151,9 @@ Public Class FrmLogin
 
             TempStr = GetSQLResult(TempStr2)
 
-            Dim stUser() As String = TempStr.Split(New [Char]() {TempStr, vbTab})
+            ' The first character is the status flag; a tab in its place keeps the field numbers, and
+            ' only tabs split the fields.
+            Dim stUser() As String = (vbTab & Mid(TempStr, 2)).Split(New [Char]() {vbTab})
 
             g_sUsercode = stUser(1).ToString()
             TempStr = stUser(2).ToString()
@@ -168,7 +174,7 @@ Public Class FrmLogin
                 g_sUserId = txtUserID.Text
 
                 SetOptionValue("UserLogin", g_sUserId)
-                SetOptionValue("UserPasswd", txtUserPass.Text)
+                SetOptionValue("UserPasswd", IIf(chkSave.Checked, txtUserPass.Text, ""))
                 SetOptionValue("UserSave", IIf(chkSave.Checked, "1", "0"))
 
                 Call OfficeInformation()

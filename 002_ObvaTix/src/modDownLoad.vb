@@ -41,6 +41,11 @@ Module ModDownLoad
                     fStream.Close()
                     rStream.Close()
                     Responses.Close()
+                    ' Stopped, or cut off before the size the server gave, the package is not whole.
+                    If DownSize < FileSize Then
+                        MessageBox.Show("인터넷 연결을 확인 후 재시도 하세요.", "인터넷 연결오류")
+                        g_bInternet = False
+                    End If
 
                     System.Threading.Thread.Sleep(50)
                     Exit Do
@@ -50,6 +55,10 @@ Module ModDownLoad
         Catch ex As Exception
             MessageBox.Show("인터넷 연결을 확인 후 재시도 하세요.", "인터넷 연결오류")
             g_bInternet = False
+        Finally
+            If fStream IsNot Nothing Then fStream.Close()
+            If rStream IsNot Nothing Then rStream.Close()
+            If Responses IsNot Nothing Then Responses.Close()
         End Try
 
     End Function

@@ -1,8 +1,6 @@
 -- Stand-in for the head-office server's data: a small sample set that PosServer loads into a new
 -- database after schema.sql, so that a user can log in and try every screen.
 -- 로그인: ID DEMO, 비밀번호 1234 (FrmLogin은 입력값을 대문자로 바꿔서 비교한다).
--- FrmLogin은 로그인 조회 응답을 첫 글자('s')로 나누므로, 로그인 조회의 열(l.code, l.pdakey,
--- cnt, l.ocode, l.name, l.hpno, o.compname, s.classcode, l.def_scode)에는 소문자 s를 쓰지 않는다.
 
 -- 사업장
 INSERT INTO office (code, compname, ceoname, addr1, addr2, telno1, compsn)
