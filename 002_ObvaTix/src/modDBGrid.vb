@@ -50,6 +50,7 @@ Friend Module modDBGrid
             DG_Degign(dbGrid)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -202,6 +203,7 @@ Friend Module modDBGrid
                         sSQL = sSQL & " WHERE (part = '0' OR part ='2') "
                     Case Else
                         '공통
+                        sSQL = sSQL & " WHERE part <> '' "
                 End Select
             Else
                 sSQL = sSQL & " WHERE part <> '' "
@@ -384,9 +386,9 @@ Friend Module modDBGrid
 
         Try
             sSQL = ""
-            sSQL = sSQL & g_sLogginID & Chr(9) & g_sUsercode & Chr(9) & "002" & Chr(9) & "3" & Chr(13)
+            sSQL = sSQL & g_sLogginID & Chr(9) & g_sUsercode & Chr(9) & "002" & Chr(9) & "4" & Chr(13)
 
-            sSQL = sSQL & "SELECT seq, pname, pnorm FROM ordbook_d "
+            sSQL = sSQL & "SELECT seq, pname, pnorm, qnt FROM ordbook_d "
             sSQL = sSQL & " WHERE ordno = '" & Replace(ocode, "'", "''") & "' "
 
             Result = GetSQLResult(sSQL)

@@ -9,8 +9,8 @@
 '   004  주문                  -> ordbook_m/ordbook_d에 저장, "s" + 새 주문번호(거래처마다 하나, TAB으로 구분)
 '   006  입금                  -> receive에 오늘 날짜로 저장, "s"
 '   007  재고실사              -> invn_chk에 입력(1) 또는 수정(2), "s"
-' 저장 명령(003, 004, 006, 007)이 실패하면 그냥 "e"를 돌려준다: 클라이언트는 Trim(응답) = "e"일
-' 때만 실패로 본다. 오류 내용은 표준 오류에 쓴다.
+' 저장 명령(003, 004, 006, 007)이 실패하면 그냥 "e"를 돌려준다: 클라이언트는 "e"로 시작하는
+' 응답을 실패로 본다. 오류 내용은 표준 오류에 쓴다.
 ' 숫자는 클라이언트의 Val()이 읽을 수 있게 쓴다: 정수는 ".0" 없이, 실수는 소수점 "."으로, 천 단위
 ' 구분 기호 없이. NULL은 빈 필드다.
 
@@ -205,11 +205,12 @@ Module PosCommands
                     End If
 
                     dicSeq(sOrdNo) += 1
-                    Exec(conn, tx, "INSERT INTO ordbook_d (ordno, seq, pname, pnorm) VALUES (@ordno, @seq, @pname, @pnorm)", _
+                    Exec(conn, tx, "INSERT INTO ordbook_d (ordno, seq, pname, pnorm, qnt) VALUES (@ordno, @seq, @pname, @pnorm, @qnt)", _
                          "@ordno", sOrdNo, _
                          "@seq", CLng(dicSeq(sOrdNo)), _
                          "@pname", Cell(aCell, COL_E상품명), _
-                         "@pnorm", Cell(aCell, COL_E규격))
+                         "@pnorm", Cell(aCell, COL_E규격), _
+                         "@qnt", Num(Cell(aCell, COL_E총수량)))
                 Next
 
                 tx.Commit()

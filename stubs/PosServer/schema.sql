@@ -187,6 +187,7 @@ CREATE TABLE ordbook_d (
     seq         INTEGER NOT NULL,
     pname       TEXT,
     pnorm       TEXT,
+    qnt         REAL DEFAULT 0,
     PRIMARY KEY (ordno, seq)
 );
 
