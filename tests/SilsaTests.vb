@@ -96,5 +96,10 @@ Public Class SilsaTests
         Check(Not f.PnlSave.Visible, "no saved notice")
         Same("재고실사 자료 등록 오류", Messages.First())
         Same("생수", f.txtStorePro.Text, "the pick stays for another try")
+
+        Messages.Clear()
+        OpenForm(Of FrmMain)().BtnSilsa.PerformClick()
+        Same("창고데이터 로드 실패", Messages.Last(), "no store list")
+        Same(0, OpenForm(Of FrmSilsa)().CmbStore.Items.Count, "the screen opens without stores")
     End Sub
 End Class

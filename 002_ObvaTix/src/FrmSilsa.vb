@@ -28,10 +28,10 @@ Public Class FrmSilsa
         Call FormInit(Me)
 
         Call Load_Storage_Store()
-        '매장선택
-        If SelectMyStore_Opt = 0 Then
+        '매장선택 (목록에 없는 순번이면 선택하지 않음)
+        If SelectMyStore_Opt = 0 And CmbStore.Items.Count > 0 Then
             CmbStore.SelectedIndex = SelectMyStore_Opt
-        ElseIf SelectMyStore_Opt > 0 Then
+        ElseIf SelectMyStore_Opt > 0 And SelectMyStore_Opt <= CmbStore.Items.Count Then
             CmbStore.SelectedIndex = SelectMyStore_Opt - 1
         End If
 
@@ -410,6 +410,7 @@ Public Class FrmSilsa
         Dim nPrice As Double
         Dim sMthCode As String = ""
         Dim sUpDown As String = ""
+        Dim nGubun As Integer
 
         Try
             ' Both fields are required; typing a name without picking a search result leaves the
@@ -437,8 +438,12 @@ Public Class FrmSilsa
             ' 일반 : 007
             sMthCode = "007"
 
-            ' 재고가 없으면 입력 있으면 수정
-            If Store_Gubun(nScode, sPcode, sPdate, g_nOcode) = 1 Then
+            ' 재고가 없으면 입력 있으면 수정, 조회 실패면 저장하지 않음
+            nGubun = Store_Gubun(nScode, sPcode, sPdate, g_nOcode)
+            If nGubun = 0 Then
+                MessageBox.Show("재고실사 자료 등록 오류")
+                Exit Sub
+            ElseIf nGubun = 1 Then
                 sUpDown = "1"
             Else
                 sUpDown = "2"
@@ -494,8 +499,8 @@ Public Class FrmSilsa
     End Sub
     ''' <summary>
     ''' Returns 1 and sets g_pQut to 0 when no count exists for this date, product, store and ocode;
-    ''' otherwise returns 2 and loads the saved qnt. After an exception it returns 0, which the
-    ''' caller treats like 2.
+    ''' otherwise returns 2 and loads the saved qnt. After an exception, or when the second lookup
+    ''' finds no count, it returns 0 and leaves g_pQut as it was, so the caller does not save.
     ''' </summary>
     Private Function Store_Gubun(ByVal scode As Integer, ByVal pcode As String, ByVal pdate As String, ByVal sacode As Integer) As Integer
         Dim es As Exception
