@@ -40,6 +40,7 @@ Partial Public Class FrmOption
             pnlPrint.Visible = False
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message)
 
         End Try
@@ -54,7 +55,7 @@ Partial Public Class FrmOption
     Private Sub BtnOptSave_Buy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOptSave_Buy.Click
         Try
             Cursor.Current = Cursors.WaitCursor
-            ' An exception here is caught without any message. Options written before it stay
+            ' An exception here is shown and ends the wait cursor. Options written before it stay
             ' saved, later ones are skipped, and the panel stays open.
             SetOptionValue("BasicNum", cmbBasicNum.SelectedIndex)
             SetOptionValue("DCKind", CmbDCKind.SelectedIndex)
@@ -90,13 +91,14 @@ Partial Public Class FrmOption
             Call MesaageSave()
             pnlBuySell.Visible = False
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
 
     Private Sub BtnOptSave_Buy2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOptSave_Buy2.Click
-        ' The second button performs the same save and shares its silent error handling.
+        ' The second button performs the same save and shares its error handling.
         BtnOptSave_Buy_Click(sender, e)
     End Sub
 
@@ -118,6 +120,7 @@ Partial Public Class FrmOption
             Call MesaageSave()
             pnlEtcOpt.Visible = False
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message)
 
         End Try

@@ -164,6 +164,7 @@ Partial Public Class FrmOption
             Call MesaageSave()
             PnlOptionCard.Visible = False
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message)
         End Try
     End Sub
