@@ -761,7 +761,7 @@ Public Class FrmTrade
             Printer.PrintText(" " & vbCrLf, Temp)
             '■발행일시
             If PrtDateVeiw_Opt = "True" Then
-                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, Temp)
+                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, Temp)
             End If
             '■공급자
             If PrtGongVeiw_Opt = "True" Then
@@ -905,7 +905,7 @@ Public Class FrmTrade
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' Finally also runs after an Exit Sub inside the Try, so every path out waits on the
             ' printer and closes it.
@@ -1017,7 +1017,7 @@ Public Class FrmTrade
                 m_Caddr1 = arrData(2)
                 m_Caddr2 = arrData(3)
                 m_Ctel = arrData(4)
-                d_jan_money = arrData(6) - arrData(5)
+                d_jan_money = Val(arrData(6)) - Val(arrData(5))
             Else
                 MessageBox.Show("통신 상태가 좋지 못합니다.")
                 Exit Sub
@@ -1062,7 +1062,7 @@ Public Class FrmTrade
 
             If PrtDateVeiw_Opt = "True" Then
                 '   ■발행일시
-                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, Temp)
+                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, Temp)
             End If
             '■ 공급자
             If PrtGongVeiw_Opt = "True" Then
@@ -1162,7 +1162,7 @@ Public Class FrmTrade
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             Printer.WaitUntilPrintEnd()
             Printer.Close()
@@ -1328,7 +1328,7 @@ Public Class FrmTrade
             Printer.PrintText(" " & vbCrLf, Temp)
             '■발행일시
             If PrtDateVeiw_Opt = "True" Then
-                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, Temp)
+                Printer.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, Temp)
             End If
             '■공급자
             If PrtGongVeiw_Opt = "True" Then
@@ -1465,7 +1465,7 @@ Public Class FrmTrade
 
             If PrtOldMisuVeiw_Opt = "True" Then
                 Printer.PrintText("전  미수액: " & _
-                    Format(d_jan_money - d_price1 + d_price2 + d_today_pay, "#,##0").PadLeft(20) & vbCrLf, Temp)
+                    Format(d_jan_money - d_price1 - d_price2 + d_today_pay, "#,##0").PadLeft(20) & vbCrLf, Temp)
             End If
 
             If PrtNowMisuVeiw_Opt = "True" Then
@@ -1491,6 +1491,7 @@ Public Class FrmTrade
                 Printer.PrintText(vbCrLf, 0)
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             Printer.WaitUntilPrintEnd()
             Printer.Close()
