@@ -322,11 +322,11 @@ Public Class InputTests
                                    CType(c, FrmCancle).BtnEnter.PerformClick()
                                End Sub)
         f.BtnCancle.PerformClick()
-        Same(2, Rows(f).Rows.Count, "the slip's line added")
+        Same(1, Rows(f).Rows.Count, "the slip's line in place of the screen's")
         Same("사이다|-1|-2|-14|1800|" & Format(Now, "yyyy-MM-dd") & "|2001|P003|-100", _
-             String.Join("|", Cell(f, 1, 1), Cell(f, 1, 3), Cell(f, 1, 4), Cell(f, 1, 5), Cell(f, 1, 6), Cell(f, 1, 8), Cell(f, 1, 9), Cell(f, 1, 10), Cell(f, 1, 11)))
+             String.Join("|", Cell(f, 0, 1), Cell(f, 0, 3), Cell(f, 0, 4), Cell(f, 0, 5), Cell(f, 0, 6), Cell(f, 0, 8), Cell(f, 0, 9), Cell(f, 0, 10), Cell(f, 0, 11)))
         Same("2001", f.txtCcode.Text)
-        Same("-24,100", f.TxtTotal.Text, "1,000 for 생수 less the 25,100 of the sale")
+        Same("-25,100", f.TxtTotal.Text, "the 25,100 of the sale")
         f.BtnSend2.PerformClick()
         Same("s0" & vbTab & "0" & vbTab & "0" & vbCr, Server("SELECT SUM(qnt), SUM(dc), SUM(total) FROM sale" & TODAY & " AND pcode = 'P003'", 3), "sale and return cancel")
     End Sub

@@ -431,22 +431,25 @@ Partial Public Class FrmInput
 	End Function
 	Private Sub Load_Trader(ByRef DG1 As DataGrid, ByRef dataset As DataSet, ByRef dt As DataTable)
 		Try
-			'Tempt DataTabl에 Colum를 추가시킨다.
-			dt.Columns.Add(New DataColumn("거래처명", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("상품명", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("규격", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("박스", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("낱개", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("총수량", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("단가", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("창고", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("일자", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("거래처코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("상품코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("수발주구분", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("바코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("특별단가지정", GetType(System.String)))
-			dataset.Tables.Add(dt)
+			' The columns are added once; a later call (반품) keeps them and only clears the rows.
+			If dt.Columns.Count <= 0 Then
+				'Tempt DataTabl에 Colum를 추가시킨다.
+				dt.Columns.Add(New DataColumn("거래처명", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("상품명", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("규격", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("박스", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("낱개", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("총수량", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("단가", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("창고", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("일자", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("거래처코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("상품코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("수발주구분", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("바코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("특별단가지정", GetType(System.String)))
+				dataset.Tables.Add(dt)
+			End If
 			DG1.DataSource = dt
 
 			DG_Degign(DG1)
