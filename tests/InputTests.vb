@@ -369,6 +369,31 @@ Public Class InputTests
                                              End Function).ToArray()
     End Function
 
+    Public Sub Job8_Deposit_CashWithThePointsOfTheTypedAmount_FailureKeepsIt()
+        ' No button shows the deposit panel: its handlers are called as its buttons would.
+        Dim f As FrmInput = Open(2)
+        Customer(f, "행복")
+        CallHidden(f, "txtInprice_GotFocus", f.txtInprice, EventArgs.Empty)
+        f.txtInprice.Text = "15000" ' typed after the field got focus (number pad off)
+        Dim sSave As String = ""
+        WhenShown("FrmPoint", Sub(p)
+                                  sSave = CType(p, FrmPoint).TxtSavePnt.Text
+                                  p.Close()
+                              End Sub)
+        CallHidden(f, "BtnPoint_Click", f.BtnPoint, EventArgs.Empty)
+        Same("150", sSave, "1 percent of 15000")
+        CallHidden(f, "BtnipSave_Click", f.BtnipSave, EventArgs.Empty)
+        Same("정상 입금 되었습니다", Messages.Last(), "cash, no card picked")
+        Same("s2001" & vbTab & "15000" & vbCr, Server("SELECT ccode, amount FROM receive", 2))
+        CallHidden(f, "txtInprice_GotFocus", f.txtInprice, EventArgs.Empty)
+        f.txtInprice.Text = "20000"
+        StopServer()
+        CallHidden(f, "BtnipSave_Click", f.BtnipSave, EventArgs.Empty)
+        Same("입금에 실패하였습니다.", Messages.Last())
+        Same("20000", f.txtInprice.Text, "the amount is kept")
+        Same(200.0, g_dSavePoint, "the points sent with it")
+    End Sub
+
     Public Sub Job9_Menu_InternetKeyboardClose()
         Dim f As FrmInput = Open(2)
         f.MenuItem6.PerformClick()

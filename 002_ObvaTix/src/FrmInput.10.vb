@@ -272,6 +272,8 @@ Partial Public Class FrmInput
 
     Private Sub BtnPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPoint.Click
         g_dRecepMoney = Val(txtInprice.Text)
+        ' Points to save are taken from the amount as it stands now, typed or from the number pad.
+        g_dSavePoint = RoundArith(g_dRecepMoney * (g_dPointPecent / 100), 0)
         g_dCurnpoint = Val(GetRecordSVR("customer", "curnpoint", "code = '" & Replace(g_sCusTomCode, "'", "''") & "'"))
         My.Forms.FrmPoint.TxtPointPecent.Text = g_dPointPecent
         My.Forms.FrmPoint.TxtOldPnt.Text = g_dCurnpoint

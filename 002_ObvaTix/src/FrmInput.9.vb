@@ -138,6 +138,8 @@ Partial Public Class FrmInput
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            Cursor.Current = Cursors.Default
         End Try
     End Sub
 #End Region
@@ -440,8 +442,9 @@ Partial Public Class FrmInput
             '숫자패드 최초 클릭값을 true로
             g_bNumView = True
         End If
-        ' Points are computed from the text at focus time, after the number pad returns. Example:
-        ' an amount of 15000 at 3 percent gives 450, rounded by RoundArith.
+        ' Points are computed from the text at focus time, after the number pad returns, and again
+        ' from the amount when the deposit is saved. Example: an amount of 15000 at 3 percent gives
+        ' 450, rounded by RoundArith.
         g_dSavePoint = RoundArith(Val(txtInprice.Text) * (g_dPointPecent / 100), 0)
 
     End Sub
@@ -502,13 +505,16 @@ Partial Public Class FrmInput
             MsgBox("입금액을 정확히 입력하세요.")
             Exit Sub
         End If
+        ' The amount may have been typed after the field got focus, so the points are taken from it.
+        g_dSavePoint = RoundArith(n_Price * (g_dPointPecent / 100), 0)
 
         '입금종류
         Dim iSpace = InStr(CmbCard2.SelectedItem, " ")
         ' InStr is 1-based and Left keeps the space, which Val ignores. Example: "01 A" gives
-        ' iSpace 3, Squal "1" and Fup " A" with its leading space.
+        ' iSpace 3, Squal "1" and Fup " A" with its leading space. With no card selected iSpace is
+        ' 0, Squal 0 and Fup stays empty.
         Squal = Val(Microsoft.VisualBasic.Left(CmbCard2.SelectedItem, iSpace))
-        Fup = Mid(CmbCard2.SelectedItem, iSpace).ToString
+        If iSpace > 0 Then Fup = Mid(CmbCard2.SelectedItem, iSpace).ToString
 
         ' If neither index is selected, cashtype stays empty.
         If CmbCashType2.SelectedIndex = 0 Then
@@ -541,9 +547,9 @@ Partial Public Class FrmInput
         rs = rs & g_dUsePoint & vbCr     'upoint
 
         sResult = GetSQLResult(rs)
-        ' Only a reply that is exactly "e" after trimming counts as failure; other replies are
-        ' treated as success.
-        If Trim(sResult) <> "e" Then
+        ' A reply starting with "e" (the server's failure, or GetSQLResult's own when the connection
+        ' fails) counts as failure; other replies are treated as success.
+        If Strings.Left(Trim(sResult), 1) <> "e" Then
             MessageBox.Show("정상 입금 되었습니다")
             IP_Clear_Txt()
             ' Points are reset so the next deposit does not resend them.
