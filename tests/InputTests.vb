@@ -46,9 +46,10 @@ Public Class InputTests
         CallHidden(f, "txtPName_KeyDown", f.txtPName, New KeyEventArgs(Keys.Enter))
     End Sub
 
-    ''' <summary>Product, quantity and discount, then 저장.</summary>
-    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "", Optional ByVal dc As String = "")
+    ''' <summary>Product, quantity, discount and a typed price if given, then 저장.</summary>
+    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "", Optional ByVal dc As String = "", Optional ByVal price As String = "")
         Product(f, name)
+        If price <> "" Then f.TxtPrice.Text = price
         f.TxtBoxQnt.Text = boxes
         f.txtQty.Text = qty
         f.TxtDC.Text = dc
@@ -292,14 +293,17 @@ Public Class InputTests
         File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
         Customer(f, "행복")
         Line(f, "사이다", "2", "", "100")
+        Line(f, "생수", "1", "", "", "1000.5")
+        Line(f, "컵라면", "1", "", "", "900.5")
+        Same("5,401", f.TxtTotal.Text)
         f.BtnPnt2.PerformClick()
         Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("공급받는자: 행복마트"), sPrint)
         Check(sPrint.Contains("누적포인트: " & "1,200".PadLeft(20)), "points of the picked customer: " & sPrint)
-        Check(sPrint.Contains("2".PadLeft(5) & "3,500".PadLeft(10) & vbCrLf) AndAlso sPrint.Contains("합계: " & "3,500".PadLeft(10)) _
-              AndAlso sPrint.Contains("현  미수액: " & "153,500".PadLeft(20)), "2 x 1800 - 100, balance 150,000: " & sPrint)
+        Check(sPrint.Contains("2".PadLeft(5) & "3,500".PadLeft(10) & vbCrLf) AndAlso sPrint.Contains("합계: " & "5,401".PadLeft(10)) _
+              AndAlso sPrint.Contains("현  미수액: " & "155,401".PadLeft(20)), "2 x 1800 - 100 + 1000.5 + 900.5 as the screen, balance 150,000: " & sPrint)
         Same("전송 완료 되었습니다", Messages.Last())
-        Same("s1", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
+        Same("s3", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
     End Sub
 
     Public Sub Job7_Return_BringsTheSlipBackNegatedAndDatedToday_CancelLeavesIt()
@@ -569,6 +573,15 @@ Public Class InputTests
         sPrint = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("소계(품목수량: 1건):"), sPrint)
         Same("s2", Server("SELECT COUNT(*) FROM sale" & TODAY).TrimEnd(CChar(vbCr)), "each print then sent")
+        For Each p As String In {"0", "1"} ' the customer cleared with C: no customer row to print
+            SetOption("Printer", p)
+            Customer(f, "행복")
+            Line(f, "사이다", "1")
+            f.BtnTxtClear4.PerformClick()
+            Messages.Clear()
+            f.BtnPnt2.PerformClick()
+            Same(New IndexOutOfRangeException().Message, Messages.First(), "printer " & p & " says why there is no receipt")
+        Next
     End Sub
 
 End Class

@@ -118,7 +118,7 @@ Partial Public Class FrmInput
 			printer.RegisterFontType(2)
             printer.PrintText(PrintTitle_Opt + vbCrLf, 58)
             printer.PrintText(" " + vbCrLf, nPrelen)
-			printer.PrintText("발행  일시: " & Format(Now(), "yyyy-MM-dd hh:mm:ss") & vbCrLf, nPrelen)
+			printer.PrintText("발행  일시: " & Format(Now(), "yyyy-MM-dd HH:mm:ss") & vbCrLf, nPrelen)
             printer.PrintText("================================" + vbCrLf, nPrelen)
             printer.PrintText("   공  급  자   " + vbCrLf, 8 + nPrelen)
 			printer.PrintText("================================" + vbCrLf, nPrelen)
@@ -202,9 +202,10 @@ Partial Public Class FrmInput
 			Next
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		Finally
-			' Waits for the job to finish before closing; errors in the Try are swallowed, so this
-			' is the only cleanup.
+			' Waits for the job to finish before closing; an error in the Try is shown first, and
+			' this is the only cleanup.
 			printer.WaitUntilPrintEnd()
 			printer.Close()
 		End Try

@@ -74,7 +74,7 @@ Partial Public Class FrmInput
 
             ' The first character of the reply is a status flag. "e" means failure; otherwise the
             ' flag is stripped and the rest is split on tabs. An empty reply throws, and the Catch
-            ' leaves without printing.
+            ' shows the error and leaves without printing.
             If sResult.Substring(0, 1) = "e" Then 'error
                 MessageBox.Show("통신 상태가 좋지 못합니다.")
                 Exit Sub
@@ -165,7 +165,7 @@ Partial Public Class FrmInput
             End If
             pt.PrintText(" " & vbCrLf, scomma)
             If PrtDateVeiw_Opt = "True" Then
-                pt.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, scomma)
+                pt.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, scomma)
             End If
 
             If PrtGongVeiw_Opt = "True" Then
@@ -214,9 +214,9 @@ Partial Public Class FrmInput
                 iBox = Trim(DGTrade(i, 6).ToString)
                 fPrice = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
 
-                ' Line amount is quantity times unit price minus the column 11 value, rounded to a
-                ' whole number by the "#,##0" format, e.g. 3 × 1,500 − 500 = 4,000.
-                val_Price = Format(iSU * iBox - fPrice, "#,##0")
+                ' Line amount is quantity times unit price minus the column 11 value, added
+                ' unrounded so the totals agree with the screen's, e.g. 3 × 1,500 − 500 = 4,000.
+                val_Price = iSU * iBox - fPrice
 
                 ' Positive amounts go to fMinus_Price, printed as 정상매출액. Zero or negative amounts
                 ' go to fPlus_Price, printed as 반품매출액.
@@ -293,6 +293,7 @@ Partial Public Class FrmInput
             Next j
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
 
         Finally

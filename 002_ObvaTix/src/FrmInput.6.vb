@@ -61,7 +61,7 @@ Partial Public Class FrmInput
             ids = GetSQLResult(Sqlres)
             ' A reply starting with "e" is an error. Otherwise the first character is a prefix,
             ' and the remaining fields follow the SELECT column order. An empty reply throws here
-            ' and ends in the Catch.
+            ' and ends in the Catch, which shows the error.
             If ids.Substring(0, 1) <> "e" Then
                 ids = ids.Substring(1)
                 strRCV = ids.Split(vbTab)
@@ -154,7 +154,7 @@ Partial Public Class FrmInput
             objPrinter.PrintText(" " & vbCrLf, lFontSize)
 
             If PrtDateVeiw_Opt = "True" Then
-                objPrinter.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, lFontSize)
+                objPrinter.PrintText("발행  일시: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, lFontSize)
             End If
             If PrtGongVeiw_Opt = "True" Then
                 objPrinter.PrintText("================================" & vbCrLf, lFontSize)
@@ -212,9 +212,9 @@ Partial Public Class FrmInput
                     ' The constant's string converts back to column 11, which is read as the
                     ' discount.
                     discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
-                    ' The amount is rounded to a whole number by the "#,##0" format before it is
-                    ' added to the total. For example, 3 × 1,500 − 200 gives 4,300.
-                    pAmount = Format(Skuapamt * price - discount, "#,##0")
+                    ' The amount is added unrounded, so the totals agree with the screen's; it is
+                    ' printed rounded. For example, 3 × 1,500 − 200 gives 4,300.
+                    pAmount = Skuapamt * price - discount
                     SumAmt_p = SumAmt_p + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
                     ' The column constants double as pad widths here: 9 for the name, 11 for spec
@@ -250,7 +250,7 @@ Partial Public Class FrmInput
                     Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
                     price = Trim(DGTrade.Item(i, 6).ToString)
                     discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
-                    pAmount = Format(Skuapamt * price - discount, "#,##0")
+                    pAmount = Skuapamt * price - discount
                     SumAmt_m = SumAmt_m + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
 
@@ -329,9 +329,9 @@ Partial Public Class FrmInput
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
-            ' This runs on every exit, including swallowed exceptions, and it waits for printing
+            ' This runs on every exit, including shown exceptions, and it waits for printing
             ' to end before the printer is closed.
             objPrinter.WaitUntilPrintEnd()
             objPrinter.Close()

@@ -123,7 +123,7 @@ Partial Public Class FrmInput
 
             m_Pt.PrintText(" " & vbCrLf, pf)
             If PrtDateVeiw_Opt = "True" Then
-                m_Pt.PrintText("발행  일시: " & Format$(Now, "yyyy-MM-dd hh:mm:ss") & vbCrLf, pf)
+                m_Pt.PrintText("발행  일시: " & Format$(Now, "yyyy-MM-dd HH:mm:ss") & vbCrLf, pf)
             End If
 
             If PrtGongVeiw_Opt = "True" Then
@@ -163,8 +163,9 @@ Partial Public Class FrmInput
                 s_sql = Trim(DGTrade(i, 6).ToString)
 
                 ' Line amount is quantity times unit price less the line's discount, e.g.
-                ' 3 × 500 − 100 = 1,400; in orders column 11 holds the 수주/발주 flag instead.
-                i_sprice = Format(CDbl(tmpStr) * CDbl(s_sql) - IIf(m_eBSG = enmBuySellGubun.BSG_주문, 0, Val(DGTrade(i, COL_E할일액_수발주구분).ToString)), "#,##0")
+                ' 3 × 500 − 100 = 1,400; in orders column 11 holds the 수주/발주 flag instead. It is
+                ' added unrounded, so the total agrees with the screen's (IntTotal).
+                i_sprice = CDbl(tmpStr) * CDbl(s_sql) - IIf(m_eBSG = enmBuySellGubun.BSG_주문, 0, Val(DGTrade(i, COL_E할일액_수발주구분).ToString))
                 dSum_sprice = dSum_sprice + i_sprice
                 dTotgeaek = dTotgeaek + Val(tmpStr)
                 '소계    
@@ -228,7 +229,7 @@ Partial Public Class FrmInput
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             ' Finally also runs on the early Exit Sub returns, so every path after New ends by
             ' waiting for the print and closing.
