@@ -406,12 +406,12 @@ Partial Public Class FrmInput
         Dim sDate, dPrice, dTotalPrice As Double
         Dim iCount As Integer
         Dim strSpool As Integer
-        Dim sMessage As String
+        Dim sMessage As String = ""
         Dim pData As Byte()
         pData = New Byte(2) {}
 
-        ' Only -1 to -5 stop the print. Any other result, including 0, goes on to spool the
-        ' receipt.
+        ' Only -1 to -5 stop the print, and their message is shown. Any other result, including
+        ' 0, goes on to spool the receipt.
         Select Case Connect_Printer()
             Case -1
                 sMessage = "Port가 오픈되어 있습니다."
@@ -472,6 +472,7 @@ Partial Public Class FrmInput
                     telno1 = strData(5)
                 Else
                     MessageBox.Show("통신 상태가 좋지 못합니다.")
+                    Colse_Printer()
                     Exit Sub
                 End If
 
@@ -487,8 +488,7 @@ Partial Public Class FrmInput
 
                 strSpool = Save_Spool("TEL:" & telno1.PadRight(13).Substring(0, 13) & " 담당자:" & caption.PadRight(3).Substring(0, 3) & Chr(10), 0, False)
 
-                ' "hh" is a 12-hour clock without AM/PM, so 14:05 prints as 02:05.
-                strSpool = Save_Spool("발행시간: " & Format(Now, "yyyy-MM-dd  hh:mm:ss") & Chr(10), 0, False)
+                strSpool = Save_Spool("발행시간: " & Format(Now, "yyyy-MM-dd  HH:mm:ss") & Chr(10), 0, False)
 
                 strSpool = Save_Spool("--------------------------------" & Chr(10), 0, False)
 
@@ -519,10 +519,12 @@ Partial Public Class FrmInput
                     MessageBox.Show("출력 데이타 전송" + strSpool.ToString + "Byte")
                 Else
                     MessageBox.Show("출력에 실패했습니다.")
+                    Colse_Printer()
                     Exit Sub
                 End If
                 Colse_Printer()
         End Select
+        If sMessage <> "" Then MessageBox.Show(sMessage)
     End Sub
 
 End Class
