@@ -46,9 +46,10 @@ Public Class InputTests
         CallHidden(f, "txtPName_KeyDown", f.txtPName, New KeyEventArgs(Keys.Enter))
     End Sub
 
-    ''' <summary>Product, quantity and discount, then 저장.</summary>
-    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "", Optional ByVal dc As String = "")
+    ''' <summary>Product, quantity, discount and a typed price if given, then 저장.</summary>
+    Private Sub Line(ByVal f As FrmInput, ByVal name As String, ByVal qty As String, Optional ByVal boxes As String = "", Optional ByVal dc As String = "", Optional ByVal price As String = "")
         Product(f, name)
+        If price <> "" Then f.TxtPrice.Text = price
         f.TxtBoxQnt.Text = boxes
         f.txtQty.Text = qty
         f.TxtDC.Text = dc
@@ -292,14 +293,17 @@ Public Class InputTests
         File.Delete(Bluebird.BIP.Printer.Printer.OutputFile)
         Customer(f, "행복")
         Line(f, "사이다", "2", "", "100")
+        Line(f, "생수", "1", "", "", "1000.5")
+        Line(f, "컵라면", "1", "", "", "900.5")
+        Same("5,401", f.TxtTotal.Text)
         f.BtnPnt2.PerformClick()
         Dim sPrint As String = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("공급받는자: 행복마트"), sPrint)
         Check(sPrint.Contains("누적포인트: " & "1,200".PadLeft(20)), "points of the picked customer: " & sPrint)
-        Check(sPrint.Contains("2".PadLeft(5) & "3,500".PadLeft(10) & vbCrLf) AndAlso sPrint.Contains("합계: " & "3,500".PadLeft(10)) _
-              AndAlso sPrint.Contains("현  미수액: " & "153,500".PadLeft(20)), "2 x 1800 - 100, balance 150,000: " & sPrint)
+        Check(sPrint.Contains("2".PadLeft(5) & "3,500".PadLeft(10) & vbCrLf) AndAlso sPrint.Contains("합계: " & "5,401".PadLeft(10)) _
+              AndAlso sPrint.Contains("현  미수액: " & "155,401".PadLeft(20)), "2 x 1800 - 100 + 1000.5 + 900.5 as the screen, balance 150,000: " & sPrint)
         Same("전송 완료 되었습니다", Messages.Last())
-        Same("s1", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
+        Same("s3", Server("SELECT COUNT(*) FROM sale" & TODAY) .TrimEnd(CChar(vbCr)))
     End Sub
 
     Public Sub Job7_Return_BringsTheSlipBackNegatedAndDatedToday_CancelLeavesIt()
@@ -322,11 +326,11 @@ Public Class InputTests
                                    CType(c, FrmCancle).BtnEnter.PerformClick()
                                End Sub)
         f.BtnCancle.PerformClick()
-        Same(2, Rows(f).Rows.Count, "the slip's line added")
+        Same(1, Rows(f).Rows.Count, "the slip's line in place of the screen's")
         Same("사이다|-1|-2|-14|1800|" & Format(Now, "yyyy-MM-dd") & "|2001|P003|-100", _
-             String.Join("|", Cell(f, 1, 1), Cell(f, 1, 3), Cell(f, 1, 4), Cell(f, 1, 5), Cell(f, 1, 6), Cell(f, 1, 8), Cell(f, 1, 9), Cell(f, 1, 10), Cell(f, 1, 11)))
+             String.Join("|", Cell(f, 0, 1), Cell(f, 0, 3), Cell(f, 0, 4), Cell(f, 0, 5), Cell(f, 0, 6), Cell(f, 0, 8), Cell(f, 0, 9), Cell(f, 0, 10), Cell(f, 0, 11)))
         Same("2001", f.txtCcode.Text)
-        Same("-24,100", f.TxtTotal.Text, "1,000 for 생수 less the 25,100 of the sale")
+        Same("-25,100", f.TxtTotal.Text, "the 25,100 of the sale")
         f.BtnSend2.PerformClick()
         Same("s0" & vbTab & "0" & vbTab & "0" & vbCr, Server("SELECT SUM(qnt), SUM(dc), SUM(total) FROM sale" & TODAY & " AND pcode = 'P003'", 3), "sale and return cancel")
     End Sub
@@ -368,6 +372,31 @@ Public Class InputTests
                                                  End Try
                                              End Function).ToArray()
     End Function
+
+    Public Sub Job8_Deposit_CashWithThePointsOfTheTypedAmount_FailureKeepsIt()
+        ' No button shows the deposit panel: its handlers are called as its buttons would.
+        Dim f As FrmInput = Open(2)
+        Customer(f, "행복")
+        CallHidden(f, "txtInprice_GotFocus", f.txtInprice, EventArgs.Empty)
+        f.txtInprice.Text = "15000" ' typed after the field got focus (number pad off)
+        Dim sSave As String = ""
+        WhenShown("FrmPoint", Sub(p)
+                                  sSave = CType(p, FrmPoint).TxtSavePnt.Text
+                                  p.Close()
+                              End Sub)
+        CallHidden(f, "BtnPoint_Click", f.BtnPoint, EventArgs.Empty)
+        Same("150", sSave, "1 percent of 15000")
+        CallHidden(f, "BtnipSave_Click", f.BtnipSave, EventArgs.Empty)
+        Same("정상 입금 되었습니다", Messages.Last(), "cash, no card picked")
+        Same("s2001" & vbTab & "15000" & vbCr, Server("SELECT ccode, amount FROM receive", 2))
+        CallHidden(f, "txtInprice_GotFocus", f.txtInprice, EventArgs.Empty)
+        f.txtInprice.Text = "20000"
+        StopServer()
+        CallHidden(f, "BtnipSave_Click", f.BtnipSave, EventArgs.Empty)
+        Same("입금에 실패하였습니다.", Messages.Last())
+        Same("20000", f.txtInprice.Text, "the amount is kept")
+        Same(200.0, g_dSavePoint, "the points sent with it")
+    End Sub
 
     Public Sub Job9_Menu_InternetKeyboardClose()
         Dim f As FrmInput = Open(2)
@@ -544,6 +573,15 @@ Public Class InputTests
         sPrint = File.ReadAllText(Bluebird.BIP.Printer.Printer.OutputFile)
         Check(sPrint.Contains("소계(품목수량: 1건):"), sPrint)
         Same("s2", Server("SELECT COUNT(*) FROM sale" & TODAY).TrimEnd(CChar(vbCr)), "each print then sent")
+        For Each p As String In {"0", "1"} ' the customer cleared with C: no customer row to print
+            SetOption("Printer", p)
+            Customer(f, "행복")
+            Line(f, "사이다", "1")
+            f.BtnTxtClear4.PerformClick()
+            Messages.Clear()
+            f.BtnPnt2.PerformClick()
+            Same(New IndexOutOfRangeException().Message, Messages.First(), "printer " & p & " says why there is no receipt")
+        Next
     End Sub
 
 End Class

@@ -118,7 +118,7 @@ Partial Public Class FrmInput
 			printer.RegisterFontType(2)
             printer.PrintText(PrintTitle_Opt + vbCrLf, 58)
             printer.PrintText(" " + vbCrLf, nPrelen)
-			printer.PrintText("발행  일시: " & Format(Now(), "yyyy-MM-dd hh:mm:ss") & vbCrLf, nPrelen)
+			printer.PrintText("발행  일시: " & Format(Now(), "yyyy-MM-dd HH:mm:ss") & vbCrLf, nPrelen)
             printer.PrintText("================================" + vbCrLf, nPrelen)
             printer.PrintText("   공  급  자   " + vbCrLf, 8 + nPrelen)
 			printer.PrintText("================================" + vbCrLf, nPrelen)
@@ -202,9 +202,10 @@ Partial Public Class FrmInput
 			Next
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		Finally
-			' Waits for the job to finish before closing; errors in the Try are swallowed, so this
-			' is the only cleanup.
+			' Waits for the job to finish before closing; an error in the Try is shown first, and
+			' this is the only cleanup.
 			printer.WaitUntilPrintEnd()
 			printer.Close()
 		End Try
@@ -272,6 +273,8 @@ Partial Public Class FrmInput
 
     Private Sub BtnPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPoint.Click
         g_dRecepMoney = Val(txtInprice.Text)
+        ' Points to save are taken from the amount as it stands now, typed or from the number pad.
+        g_dSavePoint = RoundArith(g_dRecepMoney * (g_dPointPecent / 100), 0)
         g_dCurnpoint = Val(GetRecordSVR("customer", "curnpoint", "code = '" & Replace(g_sCusTomCode, "'", "''") & "'"))
         My.Forms.FrmPoint.TxtPointPecent.Text = g_dPointPecent
         My.Forms.FrmPoint.TxtOldPnt.Text = g_dCurnpoint
@@ -431,22 +434,25 @@ Partial Public Class FrmInput
 	End Function
 	Private Sub Load_Trader(ByRef DG1 As DataGrid, ByRef dataset As DataSet, ByRef dt As DataTable)
 		Try
-			'Tempt DataTabl에 Colum를 추가시킨다.
-			dt.Columns.Add(New DataColumn("거래처명", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("상품명", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("규격", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("박스", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("낱개", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("총수량", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("단가", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("창고", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("일자", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("거래처코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("상품코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("수발주구분", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("바코드", GetType(System.String)))
-			dt.Columns.Add(New DataColumn("특별단가지정", GetType(System.String)))
-			dataset.Tables.Add(dt)
+			' The columns are added once; a later call (반품) keeps them and only clears the rows.
+			If dt.Columns.Count <= 0 Then
+				'Tempt DataTabl에 Colum를 추가시킨다.
+				dt.Columns.Add(New DataColumn("거래처명", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("상품명", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("규격", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("박스", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("낱개", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("총수량", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("단가", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("창고", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("일자", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("거래처코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("상품코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("수발주구분", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("바코드", GetType(System.String)))
+				dt.Columns.Add(New DataColumn("특별단가지정", GetType(System.String)))
+				dataset.Tables.Add(dt)
+			End If
 			DG1.DataSource = dt
 
 			DG_Degign(DG1)
