@@ -1,4 +1,0 @@
-Partial Class FrmOption
-    Inherits System.Windows.Forms.Form
-
-End Class
