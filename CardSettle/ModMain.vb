@@ -94,7 +94,7 @@ Module ModMain
             clientSocket.Connect(New IPEndPoint(ipAddress, mPort))
             stream = clientSocket.GetStream()
 
-            SendBytes = System.Text.ASCIIEncoding.Default.GetBytes(SendMsg.ToCharArray)
+            SendBytes = System.Text.Encoding.Default.GetBytes(SendMsg)
             stream.Write(SendBytes, 0, SendBytes.Length)
 
             ' The reply may come in several segments: each Read returns what has arrived so far, at
@@ -105,9 +105,9 @@ Module ModMain
                 receivedBytes = stream.Read(incomingDataBuffer, 0, incomingDataBuffer.Length - 1)
             Loop
             Try
-                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(received.ToArray(), 0, received.Length)
+                ReceivedValue = System.Text.Encoding.Default.GetString(received.ToArray(), 0, received.Length)
             Catch ex As Exception
-                ReceivedValue = System.Text.ASCIIEncoding.Default.GetString(received.ToArray(), 0, received.Length - 1)
+                ReceivedValue = System.Text.Encoding.Default.GetString(received.ToArray(), 0, received.Length - 1)
             End Try
         Catch ex As Exception
             ' Failures come back as text starting with "e", so callers can tell them from a server
@@ -167,9 +167,7 @@ Module ModMain
         DG.ForeColor = Color.Black     ' G1.ForeColor 
         DG.SelectionBackColor = Color.Yellow  ' G1.SelectionBackColor 
         DG.SelectionForeColor = Color.Black  ' G1.SelectionForeColor 
-        DG.HeaderBackColor = Color.FromArgb(CType(CType(128, Byte), Integer), _
-                                CType(CType(128, Byte), Integer), _
-                                CType(CType(255, Byte), Integer))  ' G1.SplitBackColor 
+        DG.HeaderBackColor = Color.FromArgb(128, 128, 255)  ' G1.SplitBackColor 
         DG.HeaderForeColor = Color.White ' G1.SplitForeColor 
         DG.GridLineColor = Color.BlueViolet
 
@@ -261,7 +259,7 @@ Module ModMain
         sFill = sField.PadRight(iLen).Substring(0, iLen)
         ' Pads to iLen*2 bytes in the default encoding; "abc" with iLen 5 becomes "abc  " plus 5
         ' spaces, 10 characters.
-        Return sFill & New String(Convert.ToChar(" "), iLen * 2 - System.Text.Encoding.Default.GetByteCount(sFill))
+        Return sFill & New String(" "c, iLen * 2 - System.Text.Encoding.Default.GetByteCount(sFill))
     End Function
 
     Public Sub SetOptionValue(ByVal strKey As String, ByVal strValue As String)
