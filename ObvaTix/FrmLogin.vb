@@ -73,10 +73,7 @@ Public Class FrmLogin
     End Sub
     Private Sub ReOptions()
         Dim stQuery As String
-        Dim lngLoopCtr As Long
         Dim stLine As String
-        Dim cnDB As SqlServerCe.SqlCeConnection = Nothing
-        Dim rd As SqlServerCe.SqlCeDataReader = Nothing
 
         If Not IO.File.Exists(APP_Path & "\Options\Options.txt") Then Exit Sub
 
@@ -87,7 +84,6 @@ Public Class FrmLogin
         If SQLEXECUTE(stQuery) = False Then Exit Sub
 
         Dim sw As New IO.StreamReader(APP_Path & "\Options\Options.txt")
-        lngLoopCtr = 1
         Do While True
             stLine = sw.ReadLine
 
@@ -110,8 +106,6 @@ Public Class FrmLogin
                 Exit Sub
             End If
 
-            sw.Peek()
-            lngLoopCtr = lngLoopCtr + 1
         Loop
 
         sw.Close()
@@ -120,7 +114,7 @@ Public Class FrmLogin
         PnlImpo.Visible = False
     End Sub
     Private Sub Btnlogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnlogin.Click
-        Dim rndWhn As New Random, TempStr As String, TempStr2 As String
+        Dim TempStr As String, TempStr2 As String
 
         Try
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -267,7 +261,7 @@ Public Class FrmLogin
     End Sub
 
     Private Sub UpGradeVer_Check()
-        Dim rndWhn As New Random, TempStr2 As String, lngVer As Long
+        Dim TempStr2 As String, lngVer As Long
 
         TempStr2 = g_sLogginID & vbTab & vbTab & "008" & vbTab & "5" & vbCr
         lngVer = Val(GetSQLResult(TempStr2))
