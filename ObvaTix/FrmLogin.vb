@@ -83,9 +83,9 @@ Public Class FrmLogin
 
         If SQLEXECUTE(stQuery) = False Then Exit Sub
 
-        Dim sw As New IO.StreamReader(APP_Path & "\Options\Options.txt")
+        Dim sr As New IO.StreamReader(APP_Path & "\Options\Options.txt")
         Do While True
-            stLine = sw.ReadLine
+            stLine = sr.ReadLine
 
             If stLine = "" Then Exit Do
 
@@ -102,13 +102,13 @@ Public Class FrmLogin
 
             If SQLEXECUTE(stQuery) = False Then
                 MessageBox.Show("저장에 실패했습니다")
-                sw.Close()
+                sr.Close()
                 Exit Sub
             End If
 
         Loop
 
-        sw.Close()
+        sr.Close()
     End Sub
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
         PnlImpo.Visible = False
