@@ -1,10 +1,6 @@
 Partial Public Class FrmOption
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     Private Sub FrmOption_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Try
             FormInit(Me)
