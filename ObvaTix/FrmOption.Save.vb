@@ -69,16 +69,16 @@ Partial Public Class FrmOption
             SetOptionValue("SelectAddQnt", ChkAddQnt.Checked)
             SetOptionValue("SelectProBunru", ChkProBunru.Checked)
             SetOptionValue("MyStore", CmbStore.SelectedIndex)
-            Dim ppx, zlffh As Integer
+            Dim nSpacePos, nStoreCode As Integer
 
             ' The store code is the number before the first space in the item text. For example,
-            ' "12 Main" gives ppx = 3, Left returns "12 " and Val gives 12. With no space or no
+            ' "12 Main" gives nSpacePos = 3, Left returns "12 " and Val gives 12. With no space or no
             ' selection, InStr returns 0, Left returns an empty string and the code saved is 0.
-            ppx = InStr(CStr(CmbStore.SelectedItem), " ")
-            zlffh = Val(Strings.Left(CStr(CmbStore.SelectedItem), ppx))
+            nSpacePos = InStr(CStr(CmbStore.SelectedItem), " ")
+            nStoreCode = Val(Strings.Left(CStr(CmbStore.SelectedItem), nSpacePos))
             ' MyStore holds the list position, while MyStoreCode holds the number parsed from the
             ' item text, so the two values can differ.
-            SetOptionValue("MyStoreCode", zlffh)
+            SetOptionValue("MyStoreCode", nStoreCode)
             SetOptionValue("SelectInJego", ChkJego.Checked)
             SetOptionValue("SelectSPPrice", ChkSPPrice.Checked)
 
