@@ -29,7 +29,6 @@ Friend Module modDBGrid
     Public Sub MakeDbGrid(ByRef dbGrid As Windows.Forms.DataGrid, ByRef dt As DataTable, _
                                           ByVal Result As String)
         Dim Row As DataRow, Rows() As String
-        Dim ds As New DataSet
         Dim i, j As Integer
 
         If Right(Result, 1) = Chr(13) Then Result = Left(Result, Len(Result) - 1)
