@@ -153,12 +153,12 @@ Friend Module modDBGrid
         Col3.HeaderText = "규격"
         Col3.MappingName = "규격"
         Col3.Width = 70
-        Col3.NullText = CStr(0)
+        Col3.NullText = "0"
         Dim Col4 As New Windows.Forms.DataGridTextBoxColumn
         Col4.HeaderText = "수량"
         Col4.MappingName = "수량"
         Col4.Width = 30
-        Col4.NullText = CStr(0)
+        Col4.NullText = "0"
 
         Table_Style.GridColumnStyles.Add(Col1)
         Table_Style.GridColumnStyles.Add(Col2)
