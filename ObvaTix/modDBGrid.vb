@@ -28,7 +28,7 @@ Friend Module modDBGrid
     End Sub
     Public Sub MakeDbGrid(ByRef dbGrid As Windows.Forms.DataGrid, ByRef dt As DataTable, _
                                           ByVal Result As String)
-        Dim Row As DataRow, Rows() As String
+        Dim Row As DataRow, sFields() As String
         Dim i, j As Integer
 
         If Right(Result, 1) = Chr(13) Then Result = Left(Result, Len(Result) - 1)
@@ -36,10 +36,10 @@ Friend Module modDBGrid
         Dim sRows() As String = Result.Split(Chr(13))
         Try
             For j = 0 To sRows.Length - 1
-                Rows = sRows(j).Split(Chr(9))
+                sFields = sRows(j).Split(Chr(9))
                 Row = dt.NewRow
-                For i = 0 To Rows.Length - 1
-                    Row(i) = IIf(IsDBNull(Rows(i)), "", Rows(i))
+                For i = 0 To sFields.Length - 1
+                    Row(i) = IIf(IsDBNull(sFields(i)), "", sFields(i))
                 Next
                 dt.Rows.Add(Row)
             Next
