@@ -379,7 +379,7 @@ Friend Module modDBGrid
     ''' </summary>
     Public Sub Load_Order_Detail_slave(ByRef DG1 As Windows.Forms.DataGrid, _
                                         ByVal ocode As String)
-        Dim storage As New DataTable("Order")
+        Dim orderDetail As New DataTable("Order")
         Dim Result As String
         Dim sSQL As String
 
@@ -392,13 +392,13 @@ Friend Module modDBGrid
 
             Result = GetSQLResult(sSQL)
             If Result.Substring(0, 1) <> "e" Then
-                storage.Columns.Add(New DataColumn("순서", GetType(String)))
-                storage.Columns.Add(New DataColumn("상품명", GetType(String)))
-                storage.Columns.Add(New DataColumn("규격", GetType(String)))
-                storage.Columns.Add(New DataColumn("수량", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("순서", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("상품명", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("규격", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("수량", GetType(String)))
 
                 Result = Result.Substring(1)
-                MakeDbGrid(DG1, storage, Result)
+                MakeDbGrid(DG1, orderDetail, Result)
                 CreateStyleOrder(DG1)
             End If
         Catch ex As Exception
