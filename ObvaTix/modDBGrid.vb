@@ -28,8 +28,7 @@ Friend Module modDBGrid
     End Sub
     Public Sub MakeDbGrid(ByRef dbGrid As Windows.Forms.DataGrid, ByRef dt As DataTable, _
                                           ByVal Result As String)
-        Dim Row As DataRow, Rows() As String
-        Dim ds As New DataSet
+        Dim Row As DataRow, sFields() As String
         Dim i, j As Integer
 
         If Right(Result, 1) = Chr(13) Then Result = Left(Result, Len(Result) - 1)
@@ -37,10 +36,10 @@ Friend Module modDBGrid
         Dim sRows() As String = Result.Split(Chr(13))
         Try
             For j = 0 To sRows.Length - 1
-                Rows = sRows(j).Split(Chr(9))
+                sFields = sRows(j).Split(Chr(9))
                 Row = dt.NewRow
-                For i = 0 To Rows.Length - 1
-                    Row(i) = IIf(IsDBNull(Rows(i)), "", Rows(i))
+                For i = 0 To sFields.Length - 1
+                    Row(i) = IIf(IsDBNull(sFields(i)), "", sFields(i))
                 Next
                 dt.Rows.Add(Row)
             Next
@@ -154,12 +153,12 @@ Friend Module modDBGrid
         Col3.HeaderText = "규격"
         Col3.MappingName = "규격"
         Col3.Width = 70
-        Col3.NullText = CStr(0)
+        Col3.NullText = "0"
         Dim Col4 As New Windows.Forms.DataGridTextBoxColumn
         Col4.HeaderText = "수량"
         Col4.MappingName = "수량"
         Col4.Width = 30
-        Col4.NullText = CStr(0)
+        Col4.NullText = "0"
 
         Table_Style.GridColumnStyles.Add(Col1)
         Table_Style.GridColumnStyles.Add(Col2)
@@ -380,7 +379,7 @@ Friend Module modDBGrid
     ''' </summary>
     Public Sub Load_Order_Detail_slave(ByRef DG1 As Windows.Forms.DataGrid, _
                                         ByVal ocode As String)
-        Dim storage As New DataTable("Order")
+        Dim orderDetail As New DataTable("Order")
         Dim Result As String
         Dim sSQL As String
 
@@ -393,13 +392,13 @@ Friend Module modDBGrid
 
             Result = GetSQLResult(sSQL)
             If Result.Substring(0, 1) <> "e" Then
-                storage.Columns.Add(New DataColumn("순서", GetType(String)))
-                storage.Columns.Add(New DataColumn("상품명", GetType(String)))
-                storage.Columns.Add(New DataColumn("규격", GetType(String)))
-                storage.Columns.Add(New DataColumn("수량", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("순서", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("상품명", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("규격", GetType(String)))
+                orderDetail.Columns.Add(New DataColumn("수량", GetType(String)))
 
                 Result = Result.Substring(1)
-                MakeDbGrid(DG1, storage, Result)
+                MakeDbGrid(DG1, orderDetail, Result)
                 CreateStyleOrder(DG1)
             End If
         Catch ex As Exception
