@@ -172,7 +172,7 @@ Partial Public Class FrmInput
                 s_item_name = RPad(DGTrade(i, 1).ToString & "/" & DGTrade(i, 2).ToString, 8)
 
                 m_Pt.PrintText(s_item_name & " " & tmpStr.PadLeft(5) & _
-                Format(i_sprice, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, pf)
+                Format(i_sprice, "#,##0").PadLeft(10) & vbCrLf, pf)
 
             Next
 
@@ -183,7 +183,7 @@ Partial Public Class FrmInput
             End If
 
             If PrtTotalVeiw_Opt = "True" Then
-                m_Pt.PrintText("합계: " & Format(dSum_sprice, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, 8)
+                m_Pt.PrintText("합계: " & Format(dSum_sprice, "#,##0").PadLeft(10) & vbCrLf, 8)
                 m_Pt.PrintText("--------------------------------" & vbCrLf, pf)
             End If
 

@@ -217,15 +217,13 @@ Partial Public Class FrmInput
                     pAmount = Skuapamt * price - discount
                     SumAmt_p = SumAmt_p + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
-                    ' The column constants double as pad widths here: 9 for the name, 11 for spec
-                    ' and barcode, and 10 for the number columns.
                     Sangpum = RPad(DGTrade.Item(i, 1).ToString, 9) ''상품코드2칸은 떼고 더이상 밀지 못한다...
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, COL_E할일액_수발주구분)
-                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, COL_E할일액_수발주구분)
+                    str3 = RPad(DGTrade.Item(i, 2).ToString, 11)
+                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 11)
 
-                    objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(3) & "" & (Format(price, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
-                    objPrinter.PrintText(strTemp & "" & (Format(discount, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
-                    objPrinter.PrintText(str3 & "" & (Format(pAmount, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(3) & "" & (Format(price, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(strTemp & "" & (Format(discount, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(str3 & "" & (Format(pAmount, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
                     SumCnt_p = SumCnt_p + 1
                 End If
             Next i
@@ -233,7 +231,7 @@ Partial Public Class FrmInput
             If SumCnt_p > 0 Then
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
                 ' The total line is always printed with font 1, whatever the font option is.
-                objPrinter.PrintText("판매합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_p, "#,##0")).PadLeft(COL_E상품코드 + 7) & vbCrLf, 1)
+                objPrinter.PrintText("판매합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_p, "#,##0")).PadLeft(17) & vbCrLf, 1)
                 objPrinter.PrintText("================================" & vbCrLf, lFontSize)
             End If
 
@@ -256,9 +254,9 @@ Partial Public Class FrmInput
 
                     ' Returns use other widths: 10 for the name, 12 for spec and barcode, and 7
                     ' for the numbers.
-                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, COL_E상품코드)
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, COL_E바코드)
-                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, COL_E바코드)
+                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, 10)
+                    str3 = RPad(DGTrade.Item(i, 2).ToString, 12)
+                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 12)
 
                     objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(2) & "  " & "" & (Format(price, "#,##0")).PadLeft(7) & vbCrLf, lFontSize)
                     objPrinter.PrintText(strTemp & " " & (Format(discount, "#,##0")).PadLeft(7) & vbCrLf, lFontSize)
@@ -269,7 +267,7 @@ Partial Public Class FrmInput
 
             If SumCnt_p > 0 Then
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
-                objPrinter.PrintText("반품합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_m, "#,##0")).PadLeft(COL_E상품코드 + 7) & vbCrLf, 1)
+                objPrinter.PrintText("반품합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_m, "#,##0")).PadLeft(17) & vbCrLf, 1)
                 objPrinter.PrintText("================================" & vbCrLf, lFontSize)
             End If
 
@@ -281,7 +279,7 @@ Partial Public Class FrmInput
                 ' Math.Abs gives the same result as adding the negative return total. For example,
                 ' 100,000 − 20,000 gives 80,000.
                 SumAmt = SumAmt_p - (Math.Abs(SumAmt_m))
-                objPrinter.PrintText("합계: " & (Format(SumAmt, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, 8)
+                objPrinter.PrintText("합계: " & (Format(SumAmt, "#,##0")).PadLeft(10) & vbCrLf, 8)
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
             End If
 

@@ -231,18 +231,17 @@ Partial Public Class FrmInput
                 iHapToip = iHapToip + Val(iSU)
 
                 val_name_spec = DGTrade(i, 1).ToString & "/" & DGTrade(i, 2).ToString
-                ' The width constant is used here only as a column width of 10.
-                val_name_spec = RPad(val_name_spec, COL_E상품코드) ' 상품명 + 규격
+                val_name_spec = RPad(val_name_spec, 10) ' 상품명 + 규격
                 val_Box = DGTrade(i, 3).ToString & "/" & DGTrade(i, 4).ToString & "/" & DGTrade(i, 5).ToString
                 val_Box = val_Box.PadRight(19)
-                pt.PrintText(val_name_spec & "  " & Format(iBox, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, scomma)
+                pt.PrintText(val_name_spec & "  " & Format(iBox, "#,##0").PadLeft(10) & vbCrLf, scomma)
                 ' 19 columns of box text, a space and 12 columns of amount make one 32-character
                 ' line, the width of the separators. Longer amounts are cut to their first 12
                 ' characters.
-                pt.PrintText(val_Box & " " & Format(val_Price, "#,##0").PadLeft(COL_E바코드).Substring(0, COL_E바코드) & vbCrLf, scomma)
+                pt.PrintText(val_Box & " " & Format(val_Price, "#,##0").PadLeft(12).Substring(0, 12) & vbCrLf, scomma)
             Next
             pt.PrintText("--------------------------------" & vbCrLf, scomma)
-            pt.PrintText("소계(품목수량:" & Traderdt.Rows.Count.ToString.PadLeft(2) & "건):" & Format(fHapPrice, "#,##0").PadLeft(COL_E바코드) & vbCrLf, scomma)
+            pt.PrintText("소계(품목수량:" & Traderdt.Rows.Count.ToString.PadLeft(2) & "건):" & Format(fHapPrice, "#,##0").PadLeft(12) & vbCrLf, scomma)
             pt.PrintText("================================" & vbCrLf, scomma)
             pt.PrintText("정상매출액: " & Format(fMinus_Price, "#,##0").PadLeft(20) & vbCrLf, scomma)
             pt.PrintText("반품매출액: " & Format(fPlus_Price, "#,##0").PadLeft(20) & vbCrLf, scomma)
@@ -251,7 +250,7 @@ Partial Public Class FrmInput
                 pt.PrintText("총수량합계: " & Format(iHapToip, "#,##0").PadLeft(20) & vbCrLf, scomma)
             End If
             If PrtTotalVeiw_Opt = "True" Then
-                pt.PrintText("합계: " & Format(fHapPrice, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, 8)
+                pt.PrintText("합계: " & Format(fHapPrice, "#,##0").PadLeft(10) & vbCrLf, 8)
                 pt.PrintText(" " & vbCrLf, scomma)
                 pt.PrintText("--------------------------------" & vbCrLf, scomma)
             End If

@@ -161,12 +161,12 @@ Partial Public Class FrmInput
 				dSumD = dSumD + dbDiPrice
 
 				dSumP = dSumP + dbHInPrice + dbDiPrice
-				printer.PrintText(" " + stmp1 + MFormat(dbHInPrice).PadLeft(COL_E할일액_수발주구분) + MFormat(dbDiPrice).PadLeft(8) + vbCrLf, nPrelen)
+				printer.PrintText(" " + stmp1 + MFormat(dbHInPrice).PadLeft(11) + MFormat(dbDiPrice).PadLeft(8) + vbCrLf, nPrelen)
 			Next
 			printer.PrintText("--------------------------------" + vbCrLf, nPrelen)
 			' dSumP already includes discounts, so subtracting dSumD prints deposits only: deposit
 			' 10000 with discount 500 gives dSumP 10500, dSumD 500, printed 10000.
-			printer.PrintText("합계: " + Format(dSumP - dSumD, "#,##0").PadLeft(COL_E상품코드) + vbCrLf, 8)
+			printer.PrintText("합계: " + Format(dSumP - dSumD, "#,##0").PadLeft(10) + vbCrLf, 8)
 
             printer.PrintText(" " + vbCrLf, nPrelen)
 
