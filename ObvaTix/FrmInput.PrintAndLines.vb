@@ -574,7 +574,7 @@ Partial Public Class FrmInput
         If e.KeyCode = Keys.Right Then
         End If
 
-        If e.KeyCode = COL_E특별단가적용 Then
+        If e.KeyCode = Keys.Enter Then
         End If
 
     End Sub
