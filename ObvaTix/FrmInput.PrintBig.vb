@@ -209,9 +209,7 @@ Partial Public Class FrmInput
                     ' total quantity.
                     Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
                     price = Trim(DGTrade.Item(i, 6).ToString)
-                    ' The constant's string converts back to column 11, which is read as the
-                    ' discount.
-                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
+                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     ' The amount is added unrounded, so the totals agree with the screen's; it is
                     ' printed rounded. For example, 3 × 1,500 − 200 gives 4,300.
                     pAmount = Skuapamt * price - discount
@@ -247,7 +245,7 @@ Partial Public Class FrmInput
                     ' Quantities here are negative, so SumAmt_m ends up negative or zero.
                     Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
                     price = Trim(DGTrade.Item(i, 6).ToString)
-                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
+                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     pAmount = Skuapamt * price - discount
                     SumAmt_m = SumAmt_m + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
