@@ -4,7 +4,6 @@ Imports System.Data.SqlServerCe
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
 
     ''' <summary>
     ''' All three queries run before the printer is opened, so a failed query returns without
@@ -334,5 +333,4 @@ Partial Public Class FrmInput
         End Try
     End Sub
 
-#End Region
 End Class
