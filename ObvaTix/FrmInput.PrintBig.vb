@@ -201,21 +201,21 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ''출력할 품목을 계산한다.
                 '================================
-                If Val(DGTrade.Item(i, 5)) >= (0) Then
+                If Val(DGTrade.Item(i, COL_E총수량)) >= (0) Then
 
                     ' Rows with a quantity of 0 or more print here and negative rows print as
                     ' returns. A quantity of "0" counts as one unit in both the amount and the
                     ' total quantity.
-                    Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
-                    price = Trim(DGTrade.Item(i, 6).ToString)
+                    Skuapamt = IIf(Trim(DGTrade.Item(i, COL_E총수량).ToString) = "0", "1", DGTrade.Item(i, COL_E총수량).ToString) 'qty
+                    price = Trim(DGTrade.Item(i, COL_E단가).ToString)
                     discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     ' The amount is added unrounded, so the totals agree with the screen's; it is
                     ' printed rounded. For example, 3 × 1,500 − 200 gives 4,300.
                     pAmount = Skuapamt * price - discount
                     SumAmt_p = SumAmt_p + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
-                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, 9) ''상품코드2칸은 떼고 더이상 밀지 못한다...
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, 11)
+                    Sangpum = RPad(DGTrade.Item(i, COL_E상품명).ToString, 9) ''상품코드2칸은 떼고 더이상 밀지 못한다...
+                    str3 = RPad(DGTrade.Item(i, COL_E규격).ToString, 11)
                     strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 11)
 
                     objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(3) & "" & (Format(price, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
@@ -239,11 +239,11 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ''출력할 품목을 계산한다.
                 '================================
-                If Val(DGTrade.Item(i, 5)) < 0 Then
+                If Val(DGTrade.Item(i, COL_E총수량)) < 0 Then
 
                     ' Quantities here are negative, so SumAmt_m ends up negative or zero.
-                    Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
-                    price = Trim(DGTrade.Item(i, 6).ToString)
+                    Skuapamt = IIf(Trim(DGTrade.Item(i, COL_E총수량).ToString) = "0", "1", DGTrade.Item(i, COL_E총수량).ToString) 'qty
+                    price = Trim(DGTrade.Item(i, COL_E단가).ToString)
                     discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     pAmount = Skuapamt * price - discount
                     SumAmt_m = SumAmt_m + pAmount
@@ -251,8 +251,8 @@ Partial Public Class FrmInput
 
                     ' Returns use other widths: 10 for the name, 12 for spec and barcode, and 7
                     ' for the numbers.
-                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, 10)
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, 12)
+                    Sangpum = RPad(DGTrade.Item(i, COL_E상품명).ToString, 10)
+                    str3 = RPad(DGTrade.Item(i, COL_E규격).ToString, 12)
                     strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 12)
 
                     objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(2) & "  " & "" & (Format(price, "#,##0")).PadLeft(7) & vbCrLf, lFontSize)

@@ -210,8 +210,8 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ' A quantity of "0" is counted as 1, both in the line amount and in the quantity
                 ' total.
-                iSU = IIf(Trim(DGTrade(i, 5).ToString) = "0", "1", DGTrade(i, 5).ToString)
-                iBox = Trim(DGTrade(i, 6).ToString)
+                iSU = IIf(Trim(DGTrade(i, COL_E총수량).ToString) = "0", "1", DGTrade(i, COL_E총수량).ToString)
+                iBox = Trim(DGTrade(i, COL_E단가).ToString)
                 fPrice = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
 
                 ' Line amount is quantity times unit price minus the column 11 value, added
@@ -230,9 +230,9 @@ Partial Public Class FrmInput
                 ' Sums iSU, so a row whose quantity is "0" adds 1 to 총수량합계.
                 iHapToip = iHapToip + Val(iSU)
 
-                val_name_spec = DGTrade(i, 1).ToString & "/" & DGTrade(i, 2).ToString
+                val_name_spec = DGTrade(i, COL_E상품명).ToString & "/" & DGTrade(i, COL_E규격).ToString
                 val_name_spec = RPad(val_name_spec, 10) ' 상품명 + 규격
-                val_Box = DGTrade(i, 3).ToString & "/" & DGTrade(i, 4).ToString & "/" & DGTrade(i, 5).ToString
+                val_Box = DGTrade(i, COL_E박스수량).ToString & "/" & DGTrade(i, COL_E낱개수량).ToString & "/" & DGTrade(i, COL_E총수량).ToString
                 val_Box = val_Box.PadRight(19)
                 pt.PrintText(val_name_spec & "  " & Format(iBox, "#,##0").PadLeft(10) & vbCrLf, scomma)
                 ' 19 columns of box text, a space and 12 columns of amount make one 32-character
