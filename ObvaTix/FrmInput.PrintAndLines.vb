@@ -159,8 +159,8 @@ Partial Public Class FrmInput
 
             For i = 0 To Traderdt.Rows.Count - 1
                 ' A blank quantity prints and totals as 1.
-                tmpStr = IIf(Trim(DGTrade(i, 5).ToString) = "", "1", DGTrade(i, 5).ToString)
-                s_sql = Trim(DGTrade(i, 6).ToString)
+                tmpStr = IIf(Trim(DGTrade(i, COL_E총수량).ToString) = "", "1", DGTrade(i, COL_E총수량).ToString)
+                s_sql = Trim(DGTrade(i, COL_E단가).ToString)
 
                 ' Line amount is quantity times unit price less the line's discount, e.g.
                 ' 3 × 500 − 100 = 1,400; in orders column 11 holds the 수주/발주 flag instead. It is
@@ -169,7 +169,7 @@ Partial Public Class FrmInput
                 dSum_sprice = dSum_sprice + i_sprice
                 dTotgeaek = dTotgeaek + Val(tmpStr)
                 '소계    
-                s_item_name = RPad(DGTrade(i, 1).ToString & "/" & DGTrade(i, 2).ToString, 8)
+                s_item_name = RPad(DGTrade(i, COL_E상품명).ToString & "/" & DGTrade(i, COL_E규격).ToString, 8)
 
                 m_Pt.PrintText(s_item_name & " " & tmpStr.PadLeft(5) & _
                 Format(i_sprice, "#,##0").PadLeft(10) & vbCrLf, pf)
@@ -416,23 +416,23 @@ Partial Public Class FrmInput
                 '/// 1 = 적용, "0" = 미적용
 
                 newRow = Traderdt.NewRow()
-                newRow(0) = txtCName.Text
-                newRow(1) = txtPName.Text
-                newRow(2) = txtPNorm.Text
-                newRow(3) = dProcQntOrg            '2.묶음수량
-                newRow(4) = dQnt                  '3.단품수량
-                newRow(5) = dProcamount           '4.합계수량  = 묶음수량*묶음갯수 + 단품수량
-                newRow(6) = TxtPrice.Text         '7.단가
+                newRow(COL_E거래처명) = txtCName.Text
+                newRow(COL_E상품명) = txtPName.Text
+                newRow(COL_E규격) = txtPNorm.Text
+                newRow(COL_E박스수량) = dProcQntOrg            '2.묶음수량
+                newRow(COL_E낱개수량) = dQnt                  '3.단품수량
+                newRow(COL_E총수량) = dProcamount           '4.합계수량  = 묶음수량*묶음갯수 + 단품수량
+                newRow(COL_E단가) = TxtPrice.Text         '7.단가
                 ' Columns 7 and 8 hold the two picker dates for orders, but the storage number and
                 ' today's date otherwise.
                 If i_cbWhere.SelectedIndex = 0 Then
-                    newRow(7) = Format(m_picker1.Value, "yyyy-MM-dd")
-                    newRow(8) = Format(m_picker2.Value, "yyyy-MM-dd")
+                    newRow(COL_E창고코드_주문일자) = Format(m_picker1.Value, "yyyy-MM-dd")
+                    newRow(COL_E처리일자_납품예정일자) = Format(m_picker2.Value, "yyyy-MM-dd")
                 Else
-                    newRow(7) = iStock                '8.창고 번화
-                    newRow(8) = Format(Today, "yyyy-MM-dd") '날짜 
+                    newRow(COL_E창고코드_주문일자) = iStock                '8.창고 번화
+                    newRow(COL_E처리일자_납품예정일자) = Format(Today, "yyyy-MM-dd") '날짜 
                 End If
-                newRow(9) = txtCcode.Text          '9.
+                newRow(COL_E거래처코드) = txtCcode.Text          '9.
                 newRow(COL_E상품코드) = txtPCode.Text        '상품코드
 
                 ' In order mode this column holds the "1"/"0" flag from cbDate instead of a
@@ -488,16 +488,16 @@ Partial Public Class FrmInput
                 ' Only the first line with the same product code is updated.
                 If sCode = sPcode Then
                     If iBoxqnt <> 0 Then
-                        DGTrade(idx, 3) = Val(DGTrade(idx, 3)) + iBoxqnt ' 박스
+                        DGTrade(idx, COL_E박스수량) = Val(DGTrade(idx, COL_E박스수량)) + iBoxqnt ' 박스
                     End If
                     If iQnt <> 0 Then
-                        DGTrade(idx, 4) = Val(DGTrade(idx, 4)) + iQnt 'ea
+                        DGTrade(idx, COL_E낱개수량) = Val(DGTrade(idx, COL_E낱개수량)) + iQnt 'ea
                     End If
                     tmpPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sPcode, "'", "''") & "' "))
                     ' Total units are recomputed from the updated box and unit columns with the
                     ' pack size read again, e.g. 3 boxes × 12 + 5 = 41. Price and discount stay as
                     ' stored on that line.
-                    DGTrade(idx, 5) = DGTrade(idx, 3) * tmpPackqnt + Val(DGTrade(idx, 4))
+                    DGTrade(idx, COL_E총수량) = DGTrade(idx, COL_E박스수량) * tmpPackqnt + Val(DGTrade(idx, COL_E낱개수량))
                     TempCheck = True
                     Exit For
                 End If
@@ -535,8 +535,8 @@ Partial Public Class FrmInput
             For i = 0 To RowCount - 1
                 ' The quantity is held in a Long, so a fractional quantity is rounded to a whole
                 ' number.
-                iDCKindVal = Val(DGTrade(i, 5).ToString)   '수량
-                Price = Val(DGTrade(i, 6).ToString) '금액
+                iDCKindVal = Val(DGTrade(i, COL_E총수량).ToString)   '수량
+                Price = Val(DGTrade(i, COL_E단가).ToString) '금액
                 ' For orders the column holds the order flag, not a discount, so the discount
                 ' stays 0.
                 If i_cbWhere.SelectedIndex <> 0 Then
