@@ -154,9 +154,9 @@ Partial Public Class FrmInput
 			' Columns 0, 2 and 3 of DGReceive hold the date, deposit and discount shown under the
 			' heading above.
 			For idxj = 0 To m_RowCount - 1
-				stmp1 = Trim(DGReceive.Item(idxj, 0).ToString)
-				dbHInPrice = Val(CurrenceNum(Trim(DGReceive.Item(idxj, 2).ToString)))
-				dbDiPrice = Val(CurrenceNum(Trim(DGReceive.Item(idxj, 3).ToString)))
+				stmp1 = Trim(DGReceive.Item(idxj, COL_입급일자).ToString)
+				dbHInPrice = Val(CurrenceNum(Trim(DGReceive.Item(idxj, COL_입금액).ToString)))
+				dbDiPrice = Val(CurrenceNum(Trim(DGReceive.Item(idxj, COL_할인액).ToString)))
 
 				dSumD = dSumD + dbDiPrice
 
@@ -230,39 +230,39 @@ Partial Public Class FrmInput
 		' AllowNew = False makes Mono's DataGrid drop the first line added), so it is left alone.
 		If nRow > -1 And nRow < Traderdt.Rows.Count Then
 			sScusTomCode = DGTrade.Item(nRow, COL_E상품코드)
-			dSum = Val(DGTrade.Item(nRow, 4))
+			dSum = Val(DGTrade.Item(nRow, COL_E낱개수량))
 
 			Select Case nCol
-				Case 3  '박스
+				Case COL_E박스수량  '박스
 					' When g_bNumView is True the number pad opens with the cell's value;
 					' otherwise g_sNum is taken as it stands. The flag is set back to True after
 					' each edit.
 					If g_bNumView = True Then
-						g_sNum = DGTrade.Item(nRow, 3).ToString
+						g_sNum = DGTrade.Item(nRow, COL_E박스수량).ToString
 						My.Forms.FrmNum.ShowDialog()
 					End If
-					If DGTrade.Item(nRow, 3) <> g_sNum Then
+					If DGTrade.Item(nRow, COL_E박스수량) <> g_sNum Then
 						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sScusTomCode, "'", "''") & "' "))	'규격
 						' Total quantity is boxes times pack size plus loose pieces, e.g. 2 boxes
 						' of 12 plus 5 pieces gives 29; it is computed before the new box count is
 						' stored.
-						DGTrade.Item(nRow, 5) = Val(g_sNum) * dPackqnt + Val(DGTrade.Item(nRow, 4))	'총수량
+						DGTrade.Item(nRow, COL_E총수량) = Val(g_sNum) * dPackqnt + Val(DGTrade.Item(nRow, COL_E낱개수량))	'총수량
 					End If
-					DGTrade.Item(nRow, 3) = Val(g_sNum)
+					DGTrade.Item(nRow, COL_E박스수량) = Val(g_sNum)
 					DGCustomer.Focus()
 					g_bNumView = True
-				Case 4 '낱개
+				Case COL_E낱개수량 '낱개
 					If g_bNumView = True Then
-						g_sNum = DGTrade.Item(nRow, 4).ToString
+						g_sNum = DGTrade.Item(nRow, COL_E낱개수량).ToString
 						My.Forms.FrmNum.ShowDialog()
 					End If
-					If DGTrade.Item(nRow, 4) <> g_sNum Then
+					If DGTrade.Item(nRow, COL_E낱개수량) <> g_sNum Then
 						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sScusTomCode, "'", "''") & "' "))	'규격
 						' Uses the stored box count with the newly entered piece count; column 5
 						' only changes when the entered value differs from the cell.
-						DGTrade.Item(nRow, 5) = Val(DGTrade.Item(nRow, 3)) * dPackqnt + Val(g_sNum)	'총수량
+						DGTrade.Item(nRow, COL_E총수량) = Val(DGTrade.Item(nRow, COL_E박스수량)) * dPackqnt + Val(g_sNum)	'총수량
 					End If
-					DGTrade.Item(nRow, 4) = Val(g_sNum)
+					DGTrade.Item(nRow, COL_E낱개수량) = Val(g_sNum)
 					DGCustomer.Focus()
 					g_bNumView = True
 				Case Else
@@ -398,26 +398,26 @@ Partial Public Class FrmInput
                     delimiter = vbTab
                     columns = words(nRow).Split(delimiter)
                     currData = Traderdt.NewRow()
-                    currData(0) = IIf(IsDBNull(columns(0)), "", columns(0))
-                    currData(1) = IIf(IsDBNull(columns(1)), "", columns(1))
-                    currData(2) = IIf(IsDBNull(columns(2)), "", columns(2))
+                    currData(COL_E거래처명) = IIf(IsDBNull(columns(COL_E거래처명)), "", columns(COL_E거래처명))
+                    currData(COL_E상품명) = IIf(IsDBNull(columns(COL_E상품명)), "", columns(COL_E상품명))
+                    currData(COL_E규격) = IIf(IsDBNull(columns(COL_E규격)), "", columns(COL_E규격))
                     ' Quantities and the discount are negated so the reloaded cancelled slip enters
                     ' as a reversal, e.g. 3 boxes read back become -3.
-                    currData(3) = -Val(columns(3))
-                    currData(4) = -Val(columns(4))
-                    currData(5) = -Val(columns(5))
-                    currData(6) = IIf(IsDBNull(columns(6)), "", columns(6))
-                    currData(7) = IIf(IsDBNull(columns(7)), "", columns(7))
+                    currData(COL_E박스수량) = -Val(columns(COL_E박스수량))
+                    currData(COL_E낱개수량) = -Val(columns(COL_E낱개수량))
+                    currData(COL_E총수량) = -Val(columns(COL_E총수량))
+                    currData(COL_E단가) = IIf(IsDBNull(columns(COL_E단가)), "", columns(COL_E단가))
+                    currData(COL_E창고코드_주문일자) = IIf(IsDBNull(columns(COL_E창고코드_주문일자)), "", columns(COL_E창고코드_주문일자))
                     ' The stored slip date is replaced with today's date.
-                    currData(8) = Format(Now(), "yyyy-MM-dd")
-                    currData(9) = IIf(IsDBNull(columns(9)), "", columns(9))
+                    currData(COL_E처리일자_납품예정일자) = Format(Now(), "yyyy-MM-dd")
+                    currData(COL_E거래처코드) = IIf(IsDBNull(columns(COL_E거래처코드)), "", columns(COL_E거래처코드))
                     currData(COL_E상품코드) = IIf(IsDBNull(columns(COL_E상품코드)), "", columns(COL_E상품코드))
                     currData(COL_E할일액_수발주구분) = -Val(columns(COL_E할일액_수발주구분))
                     currData(COL_E바코드) = IIf(IsDBNull(columns(COL_E바코드)), "", columns(COL_E바코드))
                     currData(COL_E특별단가적용) = "0"
                     ' With several rows, the customer fields end up holding the last row's values.
-                    Me.txtCName.Text = IIf(IsDBNull(columns(0)), "", columns(0))
-                    Me.txtCcode.Text = IIf(IsDBNull(columns(9)), "", columns(9))
+                    Me.txtCName.Text = IIf(IsDBNull(columns(COL_E거래처명)), "", columns(COL_E거래처명))
+                    Me.txtCcode.Text = IIf(IsDBNull(columns(COL_E거래처코드)), "", columns(COL_E거래처코드))
                     'Add the row to the rows collection.
 					Traderdt.Rows.Add(currData)
 				Next
