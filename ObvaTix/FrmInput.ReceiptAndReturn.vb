@@ -180,8 +180,6 @@ Partial Public Class FrmInput
 			' adding back this receipt's deposits plus discounts gives the previous one: balance
 			' 30000 with dSumP 10500 prints 40500.
 			printer.PrintText("전  미수액: " + Format(dBalance + dSumP, "#,##0").PadLeft(20) + vbCrLf, nPrelen)
-			Dim iTemp As Double
-			iTemp = dBalance - dSumP
 			printer.PrintText("현  미수액: " + Format(dBalance, "#,##0").PadLeft(20) + vbCrLf, nPrelen)
 
 			If PrintMemo_Opt <> "" Then
