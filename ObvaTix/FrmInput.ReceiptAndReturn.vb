@@ -215,7 +215,7 @@ Partial Public Class FrmInput
 		Dim dSum As Double
 		Dim nRow, nCol As Integer
 		Dim dPackqnt As Double
-		Dim sScusTomCode As String
+		Dim sPcode As String
 
 		nCnt = i_cbWhere.SelectedIndex
 		' With the first i_cbWhere entry selected, cell changes are ignored.
@@ -227,7 +227,7 @@ Partial Public Class FrmInput
 		' A row past Traderdt's last line is the desktop grid's new-row line (hiding it with the view's
 		' AllowNew = False makes Mono's DataGrid drop the first line added), so it is left alone.
 		If nRow > -1 And nRow < Traderdt.Rows.Count Then
-			sScusTomCode = DGTrade.Item(nRow, COL_E상품코드)
+			sPcode = DGTrade.Item(nRow, COL_E상품코드)
 			dSum = Val(DGTrade.Item(nRow, COL_E낱개수량))
 
 			Select Case nCol
@@ -240,7 +240,7 @@ Partial Public Class FrmInput
 						My.Forms.FrmNum.ShowDialog()
 					End If
 					If DGTrade.Item(nRow, COL_E박스수량) <> g_sNum Then
-						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sScusTomCode, "'", "''") & "' "))	'규격
+						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sPcode, "'", "''") & "' "))	'규격
 						' Total quantity is boxes times pack size plus loose pieces, e.g. 2 boxes
 						' of 12 plus 5 pieces gives 29; it is computed before the new box count is
 						' stored.
@@ -255,7 +255,7 @@ Partial Public Class FrmInput
 						My.Forms.FrmNum.ShowDialog()
 					End If
 					If DGTrade.Item(nRow, COL_E낱개수량) <> g_sNum Then
-						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sScusTomCode, "'", "''") & "' "))	'규격
+						dPackqnt = Val(GetRecordSVR("product_m", "packqnt", "code = '" & Replace(sPcode, "'", "''") & "' "))	'규격
 						' Uses the stored box count with the newly entered piece count; column 5
 						' only changes when the entered value differs from the cell.
 						DGTrade.Item(nRow, COL_E총수량) = Val(DGTrade.Item(nRow, COL_E박스수량)) * dPackqnt + Val(g_sNum)	'총수량
