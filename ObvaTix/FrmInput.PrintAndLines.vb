@@ -11,7 +11,7 @@ Partial Public Class FrmInput
         Dim Result As String
         Dim pem_email, rem_deal, cem_deal, we_deal, ad_deal, tel_deal As String
         Dim prs_deal, pem_deal, ad1_deal, ad2_deal, ctel_deal As String
-        Dim s_sql, s_item_name As String
+        Dim s_price, s_item_name As String
         Dim pf As Long
         Dim buf As Byte()
         Dim s_ui As String
@@ -160,12 +160,12 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ' A blank quantity prints and totals as 1.
                 tmpStr = IIf(Trim(DGTrade(i, COL_E총수량).ToString) = "", "1", DGTrade(i, COL_E총수량).ToString)
-                s_sql = Trim(DGTrade(i, COL_E단가).ToString)
+                s_price = Trim(DGTrade(i, COL_E단가).ToString)
 
                 ' Line amount is quantity times unit price less the line's discount, e.g.
                 ' 3 × 500 − 100 = 1,400; in orders column 11 holds the 수주/발주 flag instead. It is
                 ' added unrounded, so the total agrees with the screen's (IntTotal).
-                i_sprice = CDbl(tmpStr) * CDbl(s_sql) - IIf(m_eBSG = enmBuySellGubun.BSG_주문, 0, Val(DGTrade(i, COL_E할일액_수발주구분).ToString))
+                i_sprice = CDbl(tmpStr) * CDbl(s_price) - IIf(m_eBSG = enmBuySellGubun.BSG_주문, 0, Val(DGTrade(i, COL_E할일액_수발주구분).ToString))
                 dSum_sprice = dSum_sprice + i_sprice
                 dTotgeaek = dTotgeaek + Val(tmpStr)
                 '소계    
