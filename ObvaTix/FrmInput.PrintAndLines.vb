@@ -252,7 +252,7 @@ Partial Public Class FrmInput
         Dim Dtr As Boolean
 
         Dim bClose As Boolean
-        Dim iCloseResult As Integer
+        Dim iInitResult As Integer
         Dim result As String = ""
 
         ' Closes any open printer first so the port is opened again with the chosen settings; the
@@ -305,10 +305,10 @@ Partial Public Class FrmInput
                 Dtr = False
         End Select
 
-        iCloseResult = Init_Printer(port, Br, Dtr)
+        iInitResult = Init_Printer(port, Br, Dtr)
 
         ' Codes not listed leave result empty, so an empty message is shown.
-        Select Case iCloseResult
+        Select Case iInitResult
             Case 1 '성공
                 result = "Success"
             Case -1
