@@ -19,13 +19,13 @@ Partial Public Class FrmInput
         Dim i As Integer, j As Integer
         Dim sparray() As String
         Dim stamp() As Byte
-        Dim iBox As Double
+        Dim iPrice As Double
         Dim iSU As Double
         Dim iHapToip As Double
         Dim sbuf As String
         Dim bgcompany() As String
         Dim bscompany() As String
-        Dim fPrice As Double
+        Dim fDiscount As Double
         Dim fToipAmt As Double
         Dim fPreMisu As Double
         Dim fHapPrice As Double
@@ -211,12 +211,12 @@ Partial Public Class FrmInput
                 ' A quantity of "0" is counted as 1, both in the line amount and in the quantity
                 ' total.
                 iSU = IIf(Trim(DGTrade(i, COL_E총수량).ToString) = "0", "1", DGTrade(i, COL_E총수량).ToString)
-                iBox = Trim(DGTrade(i, COL_E단가).ToString)
-                fPrice = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
+                iPrice = Trim(DGTrade(i, COL_E단가).ToString)
+                fDiscount = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
 
                 ' Line amount is quantity times unit price minus the column 11 value, added
                 ' unrounded so the totals agree with the screen's, e.g. 3 × 1,500 − 500 = 4,000.
-                val_Price = iSU * iBox - fPrice
+                val_Price = iSU * iPrice - fDiscount
 
                 ' Positive amounts go to fMinus_Price, printed as 정상매출액. Zero or negative amounts
                 ' go to fPlus_Price, printed as 반품매출액.
@@ -234,7 +234,7 @@ Partial Public Class FrmInput
                 val_name_spec = RPad(val_name_spec, 10) ' 상품명 + 규격
                 val_Box = DGTrade(i, COL_E박스수량).ToString & "/" & DGTrade(i, COL_E낱개수량).ToString & "/" & DGTrade(i, COL_E총수량).ToString
                 val_Box = val_Box.PadRight(19)
-                pt.PrintText(val_name_spec & "  " & Format(iBox, "#,##0").PadLeft(10) & vbCrLf, scomma)
+                pt.PrintText(val_name_spec & "  " & Format(iPrice, "#,##0").PadLeft(10) & vbCrLf, scomma)
                 ' 19 columns of box text, a space and 12 columns of amount make one 32-character
                 ' line, the width of the separators. Longer amounts are cut to their first 12
                 ' characters.
