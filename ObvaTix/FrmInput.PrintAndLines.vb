@@ -323,7 +323,7 @@ Partial Public Class FrmInput
                 result = "No response from printer"
         End Select
 
-        MessageBox.Show(result.ToString)
+        MessageBox.Show(result)
     End Sub
 
 
