@@ -4,7 +4,6 @@ Imports System.Data.SqlServerCe
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
 
     ''' <summary>
     ''' All three queries run before the printer is opened, so a failed query returns without
@@ -202,30 +201,26 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ''출력할 품목을 계산한다.
                 '================================
-                If Val(DGTrade.Item(i, 5)) >= (0) Then
+                If Val(DGTrade.Item(i, COL_E총수량)) >= (0) Then
 
                     ' Rows with a quantity of 0 or more print here and negative rows print as
                     ' returns. A quantity of "0" counts as one unit in both the amount and the
                     ' total quantity.
-                    Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
-                    price = Trim(DGTrade.Item(i, 6).ToString)
-                    ' The constant's string converts back to column 11, which is read as the
-                    ' discount.
-                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
+                    Skuapamt = IIf(Trim(DGTrade.Item(i, COL_E총수량).ToString) = "0", "1", DGTrade.Item(i, COL_E총수량).ToString) 'qty
+                    price = Trim(DGTrade.Item(i, COL_E단가).ToString)
+                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     ' The amount is added unrounded, so the totals agree with the screen's; it is
                     ' printed rounded. For example, 3 × 1,500 − 200 gives 4,300.
                     pAmount = Skuapamt * price - discount
                     SumAmt_p = SumAmt_p + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
-                    ' The column constants double as pad widths here: 9 for the name, 11 for spec
-                    ' and barcode, and 10 for the number columns.
-                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, 9) ''상품코드2칸은 떼고 더이상 밀지 못한다...
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, COL_E할일액_수발주구분)
-                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, COL_E할일액_수발주구분)
+                    Sangpum = RPad(DGTrade.Item(i, COL_E상품명).ToString, 9) ''상품코드2칸은 떼고 더이상 밀지 못한다...
+                    str3 = RPad(DGTrade.Item(i, COL_E규격).ToString, 11)
+                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 11)
 
-                    objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(3) & "" & (Format(price, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
-                    objPrinter.PrintText(strTemp & "" & (Format(discount, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
-                    objPrinter.PrintText(str3 & "" & (Format(pAmount, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(3) & "" & (Format(price, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(strTemp & "" & (Format(discount, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
+                    objPrinter.PrintText(str3 & "" & (Format(pAmount, "#,##0")).PadLeft(10) & vbCrLf, lFontSize)
                     SumCnt_p = SumCnt_p + 1
                 End If
             Next i
@@ -233,7 +228,7 @@ Partial Public Class FrmInput
             If SumCnt_p > 0 Then
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
                 ' The total line is always printed with font 1, whatever the font option is.
-                objPrinter.PrintText("판매합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_p, "#,##0")).PadLeft(COL_E상품코드 + 7) & vbCrLf, 1)
+                objPrinter.PrintText("판매합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_p, "#,##0")).PadLeft(17) & vbCrLf, 1)
                 objPrinter.PrintText("================================" & vbCrLf, lFontSize)
             End If
 
@@ -244,21 +239,21 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ''출력할 품목을 계산한다.
                 '================================
-                If Val(DGTrade.Item(i, 5)) < 0 Then
+                If Val(DGTrade.Item(i, COL_E총수량)) < 0 Then
 
                     ' Quantities here are negative, so SumAmt_m ends up negative or zero.
-                    Skuapamt = IIf(Trim(DGTrade.Item(i, 5).ToString) = "0", "1", DGTrade.Item(i, 5).ToString) 'qty
-                    price = Trim(DGTrade.Item(i, 6).ToString)
-                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분.ToString))
+                    Skuapamt = IIf(Trim(DGTrade.Item(i, COL_E총수량).ToString) = "0", "1", DGTrade.Item(i, COL_E총수량).ToString) 'qty
+                    price = Trim(DGTrade.Item(i, COL_E단가).ToString)
+                    discount = Trim(DGTrade.Item(i, COL_E할일액_수발주구분))
                     pAmount = Skuapamt * price - discount
                     SumAmt_m = SumAmt_m + pAmount
                     sangcnt = sangcnt + Val(Skuapamt)
 
                     ' Returns use other widths: 10 for the name, 12 for spec and barcode, and 7
                     ' for the numbers.
-                    Sangpum = RPad(DGTrade.Item(i, 1).ToString, COL_E상품코드)
-                    str3 = RPad(DGTrade.Item(i, 2).ToString, COL_E바코드)
-                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, COL_E바코드)
+                    Sangpum = RPad(DGTrade.Item(i, COL_E상품명).ToString, 10)
+                    str3 = RPad(DGTrade.Item(i, COL_E규격).ToString, 12)
+                    strTemp = RPad(DGTrade.Item(i, COL_E바코드).ToString, 12)
 
                     objPrinter.PrintText(Sangpum & " " & (Format(Skuapamt, "")).PadLeft(2) & "  " & "" & (Format(price, "#,##0")).PadLeft(7) & vbCrLf, lFontSize)
                     objPrinter.PrintText(strTemp & " " & (Format(discount, "#,##0")).PadLeft(7) & vbCrLf, lFontSize)
@@ -269,7 +264,7 @@ Partial Public Class FrmInput
 
             If SumCnt_p > 0 Then
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
-                objPrinter.PrintText("반품합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_m, "#,##0")).PadLeft(COL_E상품코드 + 7) & vbCrLf, 1)
+                objPrinter.PrintText("반품합계(" & SumCnt_p.ToString.PadLeft(2) & "건):" & (Format(SumAmt_m, "#,##0")).PadLeft(17) & vbCrLf, 1)
                 objPrinter.PrintText("================================" & vbCrLf, lFontSize)
             End If
 
@@ -281,7 +276,7 @@ Partial Public Class FrmInput
                 ' Math.Abs gives the same result as adding the negative return total. For example,
                 ' 100,000 − 20,000 gives 80,000.
                 SumAmt = SumAmt_p - (Math.Abs(SumAmt_m))
-                objPrinter.PrintText("합계: " & (Format(SumAmt, "#,##0")).PadLeft(COL_E상품코드) & vbCrLf, 8)
+                objPrinter.PrintText("합계: " & (Format(SumAmt, "#,##0")).PadLeft(10) & vbCrLf, 8)
                 objPrinter.PrintText("--------------------------------" & vbCrLf, lFontSize)
             End If
 
@@ -338,5 +333,4 @@ Partial Public Class FrmInput
         End Try
     End Sub
 
-#End Region
 End Class

@@ -19,13 +19,13 @@ Partial Public Class FrmInput
         Dim i As Integer, j As Integer
         Dim sparray() As String
         Dim stamp() As Byte
-        Dim iBox As Double
+        Dim iPrice As Double
         Dim iSU As Double
         Dim iHapToip As Double
         Dim sbuf As String
         Dim bgcompany() As String
         Dim bscompany() As String
-        Dim fPrice As Double
+        Dim fDiscount As Double
         Dim fToipAmt As Double
         Dim fPreMisu As Double
         Dim fHapPrice As Double
@@ -210,13 +210,13 @@ Partial Public Class FrmInput
             For i = 0 To Traderdt.Rows.Count - 1
                 ' A quantity of "0" is counted as 1, both in the line amount and in the quantity
                 ' total.
-                iSU = IIf(Trim(DGTrade(i, 5).ToString) = "0", "1", DGTrade(i, 5).ToString)
-                iBox = Trim(DGTrade(i, 6).ToString)
-                fPrice = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
+                iSU = IIf(Trim(DGTrade(i, COL_E총수량).ToString) = "0", "1", DGTrade(i, COL_E총수량).ToString)
+                iPrice = Trim(DGTrade(i, COL_E단가).ToString)
+                fDiscount = Trim(CStr(DGTrade(i, COL_E할일액_수발주구분)))
 
                 ' Line amount is quantity times unit price minus the column 11 value, added
                 ' unrounded so the totals agree with the screen's, e.g. 3 × 1,500 − 500 = 4,000.
-                val_Price = iSU * iBox - fPrice
+                val_Price = iSU * iPrice - fDiscount
 
                 ' Positive amounts go to fMinus_Price, printed as 정상매출액. Zero or negative amounts
                 ' go to fPlus_Price, printed as 반품매출액.
@@ -230,19 +230,18 @@ Partial Public Class FrmInput
                 ' Sums iSU, so a row whose quantity is "0" adds 1 to 총수량합계.
                 iHapToip = iHapToip + Val(iSU)
 
-                val_name_spec = DGTrade(i, 1).ToString & "/" & DGTrade(i, 2).ToString
-                ' The width constant is used here only as a column width of 10.
-                val_name_spec = RPad(val_name_spec, COL_E상품코드) ' 상품명 + 규격
-                val_Box = DGTrade(i, 3).ToString & "/" & DGTrade(i, 4).ToString & "/" & DGTrade(i, 5).ToString
+                val_name_spec = DGTrade(i, COL_E상품명).ToString & "/" & DGTrade(i, COL_E규격).ToString
+                val_name_spec = RPad(val_name_spec, 10) ' 상품명 + 규격
+                val_Box = DGTrade(i, COL_E박스수량).ToString & "/" & DGTrade(i, COL_E낱개수량).ToString & "/" & DGTrade(i, COL_E총수량).ToString
                 val_Box = val_Box.PadRight(19)
-                pt.PrintText(val_name_spec & "  " & Format(iBox, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, scomma)
+                pt.PrintText(val_name_spec & "  " & Format(iPrice, "#,##0").PadLeft(10) & vbCrLf, scomma)
                 ' 19 columns of box text, a space and 12 columns of amount make one 32-character
                 ' line, the width of the separators. Longer amounts are cut to their first 12
                 ' characters.
-                pt.PrintText(val_Box & " " & Format(val_Price, "#,##0").PadLeft(COL_E바코드).Substring(0, COL_E바코드) & vbCrLf, scomma)
+                pt.PrintText(val_Box & " " & Format(val_Price, "#,##0").PadLeft(12).Substring(0, 12) & vbCrLf, scomma)
             Next
             pt.PrintText("--------------------------------" & vbCrLf, scomma)
-            pt.PrintText("소계(품목수량:" & Traderdt.Rows.Count.ToString.PadLeft(2) & "건):" & Format(fHapPrice, "#,##0").PadLeft(COL_E바코드) & vbCrLf, scomma)
+            pt.PrintText("소계(품목수량:" & Traderdt.Rows.Count.ToString.PadLeft(2) & "건):" & Format(fHapPrice, "#,##0").PadLeft(12) & vbCrLf, scomma)
             pt.PrintText("================================" & vbCrLf, scomma)
             pt.PrintText("정상매출액: " & Format(fMinus_Price, "#,##0").PadLeft(20) & vbCrLf, scomma)
             pt.PrintText("반품매출액: " & Format(fPlus_Price, "#,##0").PadLeft(20) & vbCrLf, scomma)
@@ -251,7 +250,7 @@ Partial Public Class FrmInput
                 pt.PrintText("총수량합계: " & Format(iHapToip, "#,##0").PadLeft(20) & vbCrLf, scomma)
             End If
             If PrtTotalVeiw_Opt = "True" Then
-                pt.PrintText("합계: " & Format(fHapPrice, "#,##0").PadLeft(COL_E상품코드) & vbCrLf, 8)
+                pt.PrintText("합계: " & Format(fHapPrice, "#,##0").PadLeft(10) & vbCrLf, 8)
                 pt.PrintText(" " & vbCrLf, scomma)
                 pt.PrintText("--------------------------------" & vbCrLf, scomma)
             End If
