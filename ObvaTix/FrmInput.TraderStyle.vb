@@ -1,4 +1,4 @@
-Imports System.Data.sqlServerCe
+Imports System.Data.SqlServerCe
 
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
