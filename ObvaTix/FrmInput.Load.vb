@@ -2,8 +2,6 @@ Imports System.Data.SqlServerCe
 Imports bbpdaapi.BBPDA
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
-#Region " Windows Form 디자이너에서 생성한 코드 "
-#End Region
 
 
     Public Sub InitForm(ByVal code As String, ByVal name As String)

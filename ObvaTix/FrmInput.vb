@@ -134,7 +134,6 @@ Partial Public Class FrmInput
     Friend WithEvents pnlPrint As System.Windows.Forms.Panel
     Friend WithEvents Button1 As System.Windows.Forms.Button
 
-#Region " Windows 설계자에서 생성한 코드 "
 
     Private m_iPricenm As Integer   'm_iPricenm == 낱개가입금
     Private m_sTblnm As String      '적용할 table 명
@@ -182,6 +181,5 @@ Partial Public Class FrmInput
     Private Const COL_E할일액_수발주구분 As Integer = 11
     Private Const COL_E바코드 As Integer = 12
     Private Const COL_E특별단가적용 As Integer = 13
-#End Region
 
 End Class
