@@ -611,7 +611,7 @@ Partial Public Class FrmInput
         Me.BtnMinus.BackColor = System.Drawing.Color.LightSalmon
         Me.BtnMinus.Location = New System.Drawing.Point(119, 107)
         Me.BtnMinus.Name = "BtnMinus"
-        Me.BtnMinus.Size = New System.Drawing.Size(COL_E바코드, COL_E할일액_수발주구분)
+        Me.BtnMinus.Size = New System.Drawing.Size(12, 11)
         Me.BtnMinus.TabIndex = 104
         Me.BtnMinus.Text = "-"
         '
@@ -620,7 +620,7 @@ Partial Public Class FrmInput
         Me.BtnPlus.BackColor = System.Drawing.Color.LightSalmon
         Me.BtnPlus.Location = New System.Drawing.Point(119, 96)
         Me.BtnPlus.Name = "BtnPlus"
-        Me.BtnPlus.Size = New System.Drawing.Size(COL_E바코드, COL_E할일액_수발주구분)
+        Me.BtnPlus.Size = New System.Drawing.Size(12, 11)
         Me.BtnPlus.TabIndex = 103
         Me.BtnPlus.Text = "+"
         '

@@ -506,7 +506,7 @@ Partial Public Class FrmInput
                     ' 4501, and the total is the sum of these rounded amounts.
                     dPrice = Format((CDbl(eachqty) * (CDbl(eachprice))), "#,##0")
                     dTotalPrice = dTotalPrice + dPrice
-                    eachcode = RPad(DGTrade.Item(iCount, 1).ToString + "/" + DGTrade.Item(iCount, 2), COL_E상품코드)
+                    eachcode = RPad(DGTrade.Item(iCount, 1).ToString + "/" + DGTrade.Item(iCount, 2), 10)
                     ' Quantity is kept to 3 characters and the amount to 9, so a quantity of 1200
                     ' prints as 120.
                     strSpool = Save_Spool(eachcode & eachqty.PadLeft(3).Substring(0, 3) & Format(dPrice, "#,##0").PadLeft(9).Substring(0, 9) & Chr(10), 0, False)
