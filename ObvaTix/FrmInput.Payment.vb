@@ -105,18 +105,18 @@ Partial Public Class FrmInput
                         sSQL = sSQL & "  '" & newnum & "' "
                         ' Doubling single quotes keeps a quote in the text from ending the SQL
                         ' string literal.
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 0).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 1).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 2).ToString(), "'", "''") & "' "        '비고
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E거래처명).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E상품명).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E규격).ToString(), "'", "''") & "' "        '비고
                         ' Val returns 0 for text that does not start with a number and stops at
                         ' the first non-numeric character, so "12abc" is stored as 12.
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 3).ToString()) '박스
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 4).ToString()) '낱개
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 5).ToString()) '수량
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 6).ToString()) '총합
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 7).ToString()) '가격
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 8).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 9).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E박스수량).ToString()) '박스
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E낱개수량).ToString()) '낱개
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E총수량).ToString()) '수량
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E단가).ToString()) '총합
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E창고코드_주문일자).ToString()) '가격
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E처리일자_납품예정일자).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E거래처코드).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E상품코드).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E할일액_수발주구분).ToString())
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E바코드).ToString(), "'", "''") & "' "
