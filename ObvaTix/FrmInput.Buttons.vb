@@ -343,17 +343,17 @@ Partial Public Class FrmInput
                 TxtPrice.Text = ""
                 DGTrade.Focus()
 
-                If DGProduct.Item(0, 0).ToString = "" Then
+                If DGProduct.Item(0, COL_Pcode).ToString = "" Then
                     MessageBox.Show("상품를 입력해 주십시요")
                     txtPName.Text = ""
                     txtPName.Focus()
 
                 Else
 
-                    txtPCode.Text = DGProduct.Item(0, 0).ToString
-                    txtPName.Text = DGProduct.Item(0, 1).ToString
-                    txtPNorm.Text = DGProduct.Item(0, 2).ToString
-                    TxtPrice.Text = DGProduct.Item(0, 3)
+                    txtPCode.Text = DGProduct.Item(0, COL_Pcode).ToString
+                    txtPName.Text = DGProduct.Item(0, COL_Pname).ToString
+                    txtPNorm.Text = DGProduct.Item(0, COL_Pnore).ToString
+                    TxtPrice.Text = DGProduct.Item(0, COL_Pprice)
 
                     '18.03.26 ***********
 
@@ -372,7 +372,7 @@ Partial Public Class FrmInput
 
                     '18.02.07 입력 시 주매입처 삽입 ********
                     If i_cbWhere.SelectedIndex <> 2 Then
-                        If SelectJuBuy_Opt = True Then Call IntJuBuy(DGProduct.Item(0, 0).ToString)
+                        If SelectJuBuy_Opt = True Then Call IntJuBuy(DGProduct.Item(0, COL_Pcode).ToString)
                     End If
                     '***********************************************
                     '18.02.27 상품 선택 시 바로 저장 후 수량입력 ***
@@ -712,12 +712,12 @@ Partial Public Class FrmInput
         ' Reads the chosen row by the same column positions as the single-match path in
         ' BtnProduct_Click.
         nR = DGProduct.CurrentCell.RowNumber
-        txtPCode.Text = DGProduct.Item(nR, 0).ToString
-        txtPName.Text = DGProduct.Item(nR, 1).ToString
-        txtPNorm.Text = DGProduct.Item(nR, 2).ToString
+        txtPCode.Text = DGProduct.Item(nR, COL_Pcode).ToString
+        txtPName.Text = DGProduct.Item(nR, COL_Pname).ToString
+        txtPNorm.Text = DGProduct.Item(nR, COL_Pnore).ToString
 
         TxtPrice.Text = ""
-        TxtPrice.Text = DGProduct.Item(nR, 3).ToString
+        TxtPrice.Text = DGProduct.Item(nR, COL_Pprice).ToString
 
         '18.03.26 ***********
 
@@ -734,7 +734,7 @@ Partial Public Class FrmInput
 
         '18.01.09 조건부 주매입거래처 삽입 추가 ********
         If i_cbWhere.SelectedIndex <> 2 Then
-            If SelectJuBuy_Opt = True Then Call IntJuBuy(DGProduct.Item(nR, 0).ToString)
+            If SelectJuBuy_Opt = True Then Call IntJuBuy(DGProduct.Item(nR, COL_Pcode).ToString)
         End If
         '***********************************************
 

@@ -313,22 +313,22 @@ Partial Public Class FrmInput
 
                     '데이터 테이블 값 추가
 
-                    r.Item(0) = IIf(IsDBNull(tempArray(0)), "", tempArray(0))
-                    r.Item(1) = IIf(IsDBNull(tempArray(1)), "", tempArray(1))
+                    r.Item(COL_입급일자) = IIf(IsDBNull(tempArray(0)), "", tempArray(0))
+                    r.Item(COL_거래처코드) = IIf(IsDBNull(tempArray(1)), "", tempArray(1))
 
-                    r.Item(2) = MFormat(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
+                    r.Item(COL_입금액) = MFormat(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
                     nAddCashValue = Val(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
                     nAddDCValue = Val(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
 
-                    r.Item(3) = MFormat(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
+                    r.Item(COL_할인액) = MFormat(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
 
 
                     ' Type 1 is cash and type 5 is card, the same codes BtnipSave_Click sends. Any
                     ' other type leaves the column empty.
                     If Val(IIf(IsDBNull(tempArray(4)), "", tempArray(4))) = 1 Then
-                        r.Item(4) = "현금"
+                        r.Item(COL_결제방법) = "현금"
                     ElseIf Val(IIf(IsDBNull(tempArray(4)), "", tempArray(4))) = 5 Then
-                        r.Item(4) = "카드"
+                        r.Item(COL_결제방법) = "카드"
                     End If
 
                     ' Each row adds its deposit and its discount to the total. Example: rows
