@@ -11,7 +11,6 @@ Partial Public Class FrmInput
 
     Private Sub FrmSale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim dr As DataRow
         Try
             FormInit(Me)
             ' Format turns the moment into text, and assigning it back to the Date value drops the
@@ -84,9 +83,7 @@ Partial Public Class FrmInput
         Dim sSQL As String = ""
         Dim sData As String = ""
         Dim ataPrice() As String = Nothing
-        Dim ataUnit() As String = Nothing
 
-        Dim iUnitCnt As Integer = 0
         Dim bResultChk As Boolean = False
 
         Try
@@ -327,7 +324,6 @@ Partial Public Class FrmInput
     End Function
     Private Function Connect_Printer() As Integer
         Dim bClosePort As Boolean = False
-        Dim strSpool As String = ""
         Dim strPortName As String = ""
         Dim lBaudRate As Integer = 0
         Dim bProtocolCheck As Boolean = False
@@ -399,9 +395,7 @@ Partial Public Class FrmInput
         Woosim_print()
     End Sub
     Private Sub Woosim_print()
-        Dim sPortSpool As String = ""
-
-        Dim sDate, dPrice, dTotalPrice As Double
+        Dim dPrice, dTotalPrice As Double
         Dim iCount As Integer
         Dim strSpool As Integer
         Dim sMessage As String = ""
@@ -429,15 +423,10 @@ Partial Public Class FrmInput
                 Dim addr2 As String = ""
                 Dim telno1 As String = ""
 
-                Dim eachcode, eachqty, eacheach As String
+                Dim eachcode, eachqty As String
                 Dim sData As String
                 Dim sSQL As String
 
-                Dim Str_temp As String = ""
-
-                Dim i As Integer
-
-                Dim strProduct As String
                 Dim strData() As String
 
                 ' These three bytes go to the printer as one control command ahead of the spooled
@@ -490,7 +479,7 @@ Partial Public Class FrmInput
 
                 strSpool = Save_Spool("--------------------------------" & Chr(10), 0, False)
 
-                Dim eachprice, eachsum As String
+                Dim eachprice As String
                 dPrice = 0
                 dTotalPrice = 0
 

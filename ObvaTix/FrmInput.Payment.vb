@@ -49,8 +49,6 @@ Partial Public Class FrmInput
                 Case 0
                 Case 1
                 Case 2
-                    Dim DS1 As New DataSet
-                    Dim dt1 As New DataTable("Receive")
 
 
                     If Trim(txtCcode.Text) = "" Or Trim(txtCName.Text) = "" Then
@@ -262,7 +260,6 @@ Partial Public Class FrmInput
 
             Dim sResult As String
 
-            Dim tonggae As DataSet
             Dim r As DataRow
             Dim responseArray As String()
             Dim tempArray As String()
@@ -293,7 +290,6 @@ Partial Public Class FrmInput
 
 
                 sResult = sResult.Substring(1)
-                tonggae = New DataSet
 
                 ' The trailing vbCr is dropped so Split yields no empty final row. Load_CrCard
                 ' handles the same case by stopping its loop one element early.
