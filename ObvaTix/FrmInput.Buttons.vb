@@ -405,11 +405,11 @@ Partial Public Class FrmInput
                 '주거래처 삽입 및 수정
                 If txtCcode.Text = "" Then
                     txtCName.Text = sJuBuyName.ToString
-                    txtCcode.Text = sSelect.ToString
+                    txtCcode.Text = sSelect
                 ElseIf txtCcode.Text <> sSelect Then
                     If MessageBox.Show("해당 제품은 주매입처가 다릅니다. 수정하시겠습니까?", "매입처", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                         txtCName.Text = sJuBuyName.ToString
-                        txtCcode.Text = sSelect.ToString
+                        txtCcode.Text = sSelect
                     End If
                 End If
 

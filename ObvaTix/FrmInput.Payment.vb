@@ -510,7 +510,7 @@ Partial Public Class FrmInput
         ' iSpace 3, Squal "1" and Fup " A" with its leading space. With no card selected iSpace is
         ' 0, Squal 0 and Fup stays empty.
         Squal = Val(Microsoft.VisualBasic.Left(CmbCard2.SelectedItem, iSpace))
-        If iSpace > 0 Then Fup = Mid(CmbCard2.SelectedItem, iSpace).ToString
+        If iSpace > 0 Then Fup = Mid(CmbCard2.SelectedItem, iSpace)
 
         ' If neither index is selected, cashtype stays empty.
         If CmbCashType2.SelectedIndex = 0 Then
