@@ -368,12 +368,12 @@ Partial Public Class FrmInput
         pdate.Width = 70
         pdate.NullText = ""
 
-        Dim qnt As New DataGridTextBoxColumn
-        qnt.HeaderText = "거래처코드"
-        qnt.MappingName = "거래처코드"
+        Dim ccode As New DataGridTextBoxColumn
+        ccode.HeaderText = "거래처코드"
+        ccode.MappingName = "거래처코드"
         ' A width of 0 hides the customer code but keeps it in the bound table.
-        qnt.Width = 0
-        qnt.NullText = ""
+        ccode.Width = 0
+        ccode.NullText = ""
 
         Dim price As New DataGridTextBoxColumn
 
@@ -389,19 +389,19 @@ Partial Public Class FrmInput
         dc.Width = 60
         dc.NullText = ""
 
-        Dim total As New DataGridTextBoxColumn
+        Dim paytype As New DataGridTextBoxColumn
 
-        total.HeaderText = "결제방법"
-        total.MappingName = "결제방법"
-        total.Width = 60
-        total.NullText = ""
+        paytype.HeaderText = "결제방법"
+        paytype.MappingName = "결제방법"
+        paytype.Width = 60
+        paytype.NullText = ""
 
         table.GridColumnStyles.Add(pdate)
-        table.GridColumnStyles.Add(qnt)
+        table.GridColumnStyles.Add(ccode)
         table.GridColumnStyles.Add(price)
 
         table.GridColumnStyles.Add(dc)
-        table.GridColumnStyles.Add(total)
+        table.GridColumnStyles.Add(paytype)
 
         ' Clearing first leaves exactly one style for "Receive" on each reload.
         DG1.TableStyles.Clear()
@@ -473,8 +473,8 @@ Partial Public Class FrmInput
 
 #Region "입금 저장"
     Private Sub BtnipSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnipSave.Click
-        Dim Scode As String = ""
-        Dim Txprice As String = ""
+        Dim amount As String = ""
+        Dim command As String = ""
         Dim SellDC As String = ""
         Dim memo As String = ""
         Dim ccode As String = ""
@@ -520,20 +520,20 @@ Partial Public Class FrmInput
         End If
 
         ' Val stops at a comma, so "1,000" is sent as 1.
-        Scode = Val(txtInprice.Text)
+        amount = Val(txtInprice.Text)
         SellDC = Val(TxtIpDC.Text)
         memo = TxtIpMemo.Text
         ccode = txtCcode.Text
-        Txprice = "006"
+        command = "006"
 
         rs = ""
         ' The header uses "006" and "10", followed by one tab-separated record of ten fields. The
         ' order of the fields must stay as listed.
-        rs = rs & g_sLogginID & vbTab & g_sUsercode & vbTab & Txprice & vbTab & "10" & vbCr
+        rs = rs & g_sLogginID & vbTab & g_sUsercode & vbTab & command & vbTab & "10" & vbCr
 
         rs = rs & g_nOcode & vbTab
         rs = rs & ccode & vbTab        'ccode
-        rs = rs & Scode & vbTab         'amount
+        rs = rs & amount & vbTab         'amount
         rs = rs & SellDC & vbTab            'dc
         rs = rs & memo & vbTab           'memo
         rs = rs & cashtype & vbTab         'cashtype
