@@ -2,8 +2,6 @@ Imports System.Data.SqlServerCe
 Imports bbpdaapi.BBPDA
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
-#Region " Windows Form 디자이너에서 생성한 코드 "
-#End Region
 
 
     Public Sub InitForm(ByVal code As String, ByVal name As String)
@@ -13,7 +11,6 @@ Partial Public Class FrmInput
 
     Private Sub FrmSale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim dr As DataRow
         Try
             FormInit(Me)
             ' Format turns the moment into text, and assigning it back to the Date value drops the
@@ -86,9 +83,7 @@ Partial Public Class FrmInput
         Dim sSQL As String = ""
         Dim sData As String = ""
         Dim ataPrice() As String = Nothing
-        Dim ataUnit() As String = Nothing
 
-        Dim iUnitCnt As Integer = 0
         Dim bResultChk As Boolean = False
 
         Try
@@ -329,7 +324,6 @@ Partial Public Class FrmInput
     End Function
     Private Function Connect_Printer() As Integer
         Dim bClosePort As Boolean = False
-        Dim strSpool As String = ""
         Dim strPortName As String = ""
         Dim lBaudRate As Integer = 0
         Dim bProtocolCheck As Boolean = False
@@ -401,9 +395,7 @@ Partial Public Class FrmInput
         Woosim_print()
     End Sub
     Private Sub Woosim_print()
-        Dim sPortSpool As String = ""
-
-        Dim sDate, dPrice, dTotalPrice As Double
+        Dim dPrice, dTotalPrice As Double
         Dim iCount As Integer
         Dim strSpool As Integer
         Dim sMessage As String = ""
@@ -431,15 +423,10 @@ Partial Public Class FrmInput
                 Dim addr2 As String = ""
                 Dim telno1 As String = ""
 
-                Dim eachcode, eachqty, eacheach As String
+                Dim eachcode, eachqty As String
                 Dim sData As String
                 Dim sSQL As String
 
-                Dim Str_temp As String = ""
-
-                Dim i As Integer
-
-                Dim strProduct As String
                 Dim strData() As String
 
                 ' These three bytes go to the printer as one control command ahead of the spooled
@@ -492,7 +479,7 @@ Partial Public Class FrmInput
 
                 strSpool = Save_Spool("--------------------------------" & Chr(10), 0, False)
 
-                Dim eachprice, eachsum As String
+                Dim eachprice As String
                 dPrice = 0
                 dTotalPrice = 0
 
@@ -508,7 +495,7 @@ Partial Public Class FrmInput
                     ' 4501, and the total is the sum of these rounded amounts.
                     dPrice = Format((CDbl(eachqty) * (CDbl(eachprice))), "#,##0")
                     dTotalPrice = dTotalPrice + dPrice
-                    eachcode = RPad(DGTrade.Item(iCount, 1).ToString + "/" + DGTrade.Item(iCount, 2), COL_E상품코드)
+                    eachcode = RPad(DGTrade.Item(iCount, 1).ToString + "/" + DGTrade.Item(iCount, 2), 10)
                     ' Quantity is kept to 3 characters and the amount to 9, so a quantity of 1200
                     ' prints as 120.
                     strSpool = Save_Spool(eachcode & eachqty.PadLeft(3).Substring(0, 3) & Format(dPrice, "#,##0").PadLeft(9).Substring(0, 9) & Chr(10), 0, False)

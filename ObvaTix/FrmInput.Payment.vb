@@ -49,8 +49,6 @@ Partial Public Class FrmInput
                 Case 0
                 Case 1
                 Case 2
-                    Dim DS1 As New DataSet
-                    Dim dt1 As New DataTable("Receive")
 
 
                     If Trim(txtCcode.Text) = "" Or Trim(txtCName.Text) = "" Then
@@ -105,18 +103,18 @@ Partial Public Class FrmInput
                         sSQL = sSQL & "  '" & newnum & "' "
                         ' Doubling single quotes keeps a quote in the text from ending the SQL
                         ' string literal.
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 0).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 1).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 2).ToString(), "'", "''") & "' "        '비고
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E거래처명).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E상품명).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E규격).ToString(), "'", "''") & "' "        '비고
                         ' Val returns 0 for text that does not start with a number and stops at
                         ' the first non-numeric character, so "12abc" is stored as 12.
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 3).ToString()) '박스
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 4).ToString()) '낱개
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 5).ToString()) '수량
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 6).ToString()) '총합
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, 7).ToString()) '가격
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 8).ToString(), "'", "''") & "' "
-                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, 9).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E박스수량).ToString()) '박스
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E낱개수량).ToString()) '낱개
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E총수량).ToString()) '수량
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E단가).ToString()) '총합
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E창고코드_주문일자).ToString()) '가격
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E처리일자_납품예정일자).ToString(), "'", "''") & "' "
+                        sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E거래처코드).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E상품코드).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E할일액_수발주구분).ToString())
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E바코드).ToString(), "'", "''") & "' "
@@ -262,7 +260,6 @@ Partial Public Class FrmInput
 
             Dim sResult As String
 
-            Dim tonggae As DataSet
             Dim r As DataRow
             Dim responseArray As String()
             Dim tempArray As String()
@@ -293,7 +290,6 @@ Partial Public Class FrmInput
 
 
                 sResult = sResult.Substring(1)
-                tonggae = New DataSet
 
                 ' The trailing vbCr is dropped so Split yields no empty final row. Load_CrCard
                 ' handles the same case by stopping its loop one element early.
@@ -313,22 +309,22 @@ Partial Public Class FrmInput
 
                     '데이터 테이블 값 추가
 
-                    r.Item(0) = IIf(IsDBNull(tempArray(0)), "", tempArray(0))
-                    r.Item(1) = IIf(IsDBNull(tempArray(1)), "", tempArray(1))
+                    r.Item(COL_입급일자) = IIf(IsDBNull(tempArray(0)), "", tempArray(0))
+                    r.Item(COL_거래처코드) = IIf(IsDBNull(tempArray(1)), "", tempArray(1))
 
-                    r.Item(2) = MFormat(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
+                    r.Item(COL_입금액) = MFormat(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
                     nAddCashValue = Val(IIf(IsDBNull(tempArray(2)), "", tempArray(2)))
                     nAddDCValue = Val(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
 
-                    r.Item(3) = MFormat(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
+                    r.Item(COL_할인액) = MFormat(IIf(IsDBNull(tempArray(3)), "", tempArray(3)))
 
 
                     ' Type 1 is cash and type 5 is card, the same codes BtnipSave_Click sends. Any
                     ' other type leaves the column empty.
                     If Val(IIf(IsDBNull(tempArray(4)), "", tempArray(4))) = 1 Then
-                        r.Item(4) = "현금"
+                        r.Item(COL_결제방법) = "현금"
                     ElseIf Val(IIf(IsDBNull(tempArray(4)), "", tempArray(4))) = 5 Then
-                        r.Item(4) = "카드"
+                        r.Item(COL_결제방법) = "카드"
                     End If
 
                     ' Each row adds its deposit and its discount to the total. Example: rows
@@ -372,12 +368,12 @@ Partial Public Class FrmInput
         pdate.Width = 70
         pdate.NullText = ""
 
-        Dim qnt As New DataGridTextBoxColumn
-        qnt.HeaderText = "거래처코드"
-        qnt.MappingName = "거래처코드"
+        Dim ccode As New DataGridTextBoxColumn
+        ccode.HeaderText = "거래처코드"
+        ccode.MappingName = "거래처코드"
         ' A width of 0 hides the customer code but keeps it in the bound table.
-        qnt.Width = 0
-        qnt.NullText = ""
+        ccode.Width = 0
+        ccode.NullText = ""
 
         Dim price As New DataGridTextBoxColumn
 
@@ -393,19 +389,19 @@ Partial Public Class FrmInput
         dc.Width = 60
         dc.NullText = ""
 
-        Dim total As New DataGridTextBoxColumn
+        Dim paytype As New DataGridTextBoxColumn
 
-        total.HeaderText = "결제방법"
-        total.MappingName = "결제방법"
-        total.Width = 60
-        total.NullText = ""
+        paytype.HeaderText = "결제방법"
+        paytype.MappingName = "결제방법"
+        paytype.Width = 60
+        paytype.NullText = ""
 
         table.GridColumnStyles.Add(pdate)
-        table.GridColumnStyles.Add(qnt)
+        table.GridColumnStyles.Add(ccode)
         table.GridColumnStyles.Add(price)
 
         table.GridColumnStyles.Add(dc)
-        table.GridColumnStyles.Add(total)
+        table.GridColumnStyles.Add(paytype)
 
         ' Clearing first leaves exactly one style for "Receive" on each reload.
         DG1.TableStyles.Clear()
@@ -477,8 +473,8 @@ Partial Public Class FrmInput
 
 #Region "입금 저장"
     Private Sub BtnipSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnipSave.Click
-        Dim Scode As String = ""
-        Dim Txprice As String = ""
+        Dim amount As String = ""
+        Dim command As String = ""
         Dim SellDC As String = ""
         Dim memo As String = ""
         Dim ccode As String = ""
@@ -514,7 +510,7 @@ Partial Public Class FrmInput
         ' iSpace 3, Squal "1" and Fup " A" with its leading space. With no card selected iSpace is
         ' 0, Squal 0 and Fup stays empty.
         Squal = Val(Microsoft.VisualBasic.Left(CmbCard2.SelectedItem, iSpace))
-        If iSpace > 0 Then Fup = Mid(CmbCard2.SelectedItem, iSpace).ToString
+        If iSpace > 0 Then Fup = Mid(CmbCard2.SelectedItem, iSpace)
 
         ' If neither index is selected, cashtype stays empty.
         If CmbCashType2.SelectedIndex = 0 Then
@@ -524,20 +520,20 @@ Partial Public Class FrmInput
         End If
 
         ' Val stops at a comma, so "1,000" is sent as 1.
-        Scode = Val(txtInprice.Text)
+        amount = Val(txtInprice.Text)
         SellDC = Val(TxtIpDC.Text)
         memo = TxtIpMemo.Text
         ccode = txtCcode.Text
-        Txprice = "006"
+        command = "006"
 
         rs = ""
         ' The header uses "006" and "10", followed by one tab-separated record of ten fields. The
         ' order of the fields must stay as listed.
-        rs = rs & g_sLogginID & vbTab & g_sUsercode & vbTab & Txprice & vbTab & "10" & vbCr
+        rs = rs & g_sLogginID & vbTab & g_sUsercode & vbTab & command & vbTab & "10" & vbCr
 
         rs = rs & g_nOcode & vbTab
         rs = rs & ccode & vbTab        'ccode
-        rs = rs & Scode & vbTab         'amount
+        rs = rs & amount & vbTab         'amount
         rs = rs & SellDC & vbTab            'dc
         rs = rs & memo & vbTab           'memo
         rs = rs & cashtype & vbTab         'cashtype
