@@ -111,8 +111,8 @@ Partial Public Class FrmInput
                         sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E박스수량).ToString()) '박스
                         sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E낱개수량).ToString()) '낱개
                         sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E총수량).ToString()) '수량
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E단가).ToString()) '총합
-                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E창고코드_주문일자).ToString()) '가격
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E단가).ToString())
+                        sSQL = sSQL & ", " & Val(DGTrade.Item(lLoop, COL_E창고코드_주문일자).ToString())
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E처리일자_납품예정일자).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E거래처코드).ToString(), "'", "''") & "' "
                         sSQL = sSQL & ", '" & Replace(DGTrade.Item(lLoop, COL_E상품코드).ToString(), "'", "''") & "' "
