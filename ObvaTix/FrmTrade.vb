@@ -8,7 +8,7 @@ Public Class FrmTrade
     ''' Rows from the last search, including the totals row. The print loops use it as their bound.
     ''' </summary>
     Private m_RowCount As Integer
-#Region "T99_Trade grid Column Value"
+#Region "Trade grid Column Value"
     ''' <summary>
     ''' Grid column indexes, in the order of the table built in GradeReset and Load_Search_Trader.
     ''' COL_할인 and COL_바코드 are read when printing.
