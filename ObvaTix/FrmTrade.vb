@@ -810,7 +810,7 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
+                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     ' Amount is quantity times price minus the line discount, rounded to whole
                     ' units by the #,##0 format: 3 × 1,500 − 200 = 4,300.
                     d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
@@ -1379,7 +1379,7 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
+                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
                     d_price1 = d_price1 + d_price_all
                     Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
@@ -1425,7 +1425,7 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
+                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
                     d_price2 = d_price2 + d_price_all
                     Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
