@@ -255,23 +255,23 @@ Public Class FrmTrade
                     ' load ends in the Catch, and the grid keeps what it showed before.
                     arrData_Line = arrData(str).Split(Convert.ToChar(vbTab))
                     DataRow = dtResult.NewRow
-                    DataRow(0) = ""
-                    DataRow(1) = IIf(IsDBNull(arrData_Line(1)), "", arrData_Line(1))
-                    DataRow(2) = IIf(IsDBNull(arrData_Line(2)), "", arrData_Line(2))
-                    DataRow(3) = IIf(IsDBNull(arrData_Line(3)), "", arrData_Line(3))
-                    DataRow(4) = IIf(IsDBNull(arrData_Line(4)), "", arrData_Line(4))
+                    DataRow(COL_선택) = ""
+                    DataRow(COL_거래번호) = IIf(IsDBNull(arrData_Line(1)), "", arrData_Line(1))
+                    DataRow(COL_거래일자) = IIf(IsDBNull(arrData_Line(2)), "", arrData_Line(2))
+                    DataRow(COL_상품코드) = IIf(IsDBNull(arrData_Line(3)), "", arrData_Line(3))
+                    DataRow(COL_상품명) = IIf(IsDBNull(arrData_Line(4)), "", arrData_Line(4))
 
-                    DataRow(5) = IIf(IsDBNull(arrData_Line(5)), "", arrData_Line(5))
-                    DataRow(6) = IIf(IsDBNull(arrData_Line(6)), "", arrData_Line(6))
-                    DataRow(7) = IIf(IsDBNull(arrData_Line(7)), "", arrData_Line(7))
-                    DataRow(8) = IIf(IsDBNull(arrData_Line(8)), "", arrData_Line(8))
-                    DataRow(9) = IIf(IsDBNull(arrData_Line(9)), "", MFormat(arrData_Line(9)))
+                    DataRow(COL_규격) = IIf(IsDBNull(arrData_Line(5)), "", arrData_Line(5))
+                    DataRow(COL_박스) = IIf(IsDBNull(arrData_Line(6)), "", arrData_Line(6))
+                    DataRow(COL_낱개) = IIf(IsDBNull(arrData_Line(7)), "", arrData_Line(7))
+                    DataRow(COL_총수량) = IIf(IsDBNull(arrData_Line(8)), "", arrData_Line(8))
+                    DataRow(COL_단가) = IIf(IsDBNull(arrData_Line(9)), "", MFormat(arrData_Line(9)))
 
-                    DataRow(10) = IIf(IsDBNull(arrData_Line(10)), "", MFormat(arrData_Line(10)))
-                    DataRow(11) = IIf(IsDBNull(arrData_Line(11)), "", MFormat(arrData_Line(11)))
-                    DataRow(12) = IIf(IsDBNull(arrData_Line(12)), "", MFormat(arrData_Line(12)))
-                    DataRow(13) = IIf(IsDBNull(arrData_Line(13)), "", MFormat(arrData_Line(13)))
-                    DataRow(14) = IIf(IsDBNull(arrData_Line(14)), "", arrData_Line(14))
+                    DataRow(COL_공급가액) = IIf(IsDBNull(arrData_Line(10)), "", MFormat(arrData_Line(10)))
+                    DataRow(COL_부가세) = IIf(IsDBNull(arrData_Line(11)), "", MFormat(arrData_Line(11)))
+                    DataRow(COL_할인) = IIf(IsDBNull(arrData_Line(12)), "", MFormat(arrData_Line(12)))
+                    DataRow(COL_합계) = IIf(IsDBNull(arrData_Line(13)), "", MFormat(arrData_Line(13)))
+                    DataRow(COL_바코드) = IIf(IsDBNull(arrData_Line(14)), "", arrData_Line(14))
 
 
                     ' Totals are summed from the raw reply fields, not from the MFormat-ed cells.
@@ -292,22 +292,22 @@ Public Class FrmTrade
 
                 ' The totals row always goes last. The print loops depend on this and skip it.
                 DataRow = dtResult.NewRow
-                DataRow(0) = ""
-                DataRow(1) = "합계"
-                DataRow(2) = "합계"
-                DataRow(3) = ""
-                DataRow(4) = ""
-                DataRow(5) = ""
-                DataRow(6) = m_Box.ToString
-                DataRow(7) = m_Piece.ToString
-                DataRow(8) = m_Qty.ToString
-                DataRow(9) = MFormat(m_Price.ToString)
+                DataRow(COL_선택) = ""
+                DataRow(COL_거래번호) = "합계"
+                DataRow(COL_거래일자) = "합계"
+                DataRow(COL_상품코드) = ""
+                DataRow(COL_상품명) = ""
+                DataRow(COL_규격) = ""
+                DataRow(COL_박스) = m_Box.ToString
+                DataRow(COL_낱개) = m_Piece.ToString
+                DataRow(COL_총수량) = m_Qty.ToString
+                DataRow(COL_단가) = MFormat(m_Price.ToString)
 
-                DataRow(10) = MFormat(m_AMOUNT.ToString)
-                DataRow(11) = MFormat(m_TAX.ToString)
-                DataRow(12) = MFormat(m_DC.ToString)
-                DataRow(13) = MFormat(m_Total.ToString)
-                DataRow(14) = ""
+                DataRow(COL_공급가액) = MFormat(m_AMOUNT.ToString)
+                DataRow(COL_부가세) = MFormat(m_TAX.ToString)
+                DataRow(COL_할인) = MFormat(m_DC.ToString)
+                DataRow(COL_합계) = MFormat(m_Total.ToString)
+                DataRow(COL_바코드) = ""
                 dtResult.Rows.Add(DataRow)
 
                 DG1.DataSource = dtResult
@@ -803,13 +803,13 @@ Public Class FrmTrade
             d_price3 = 0
             Dim nCount As Integer = 0
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" Then
+                If DGTradeSearch.Item(I, COL_선택) = "√" Then
 
                     ' A total quantity of exactly "0" is priced as one unit.
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
                     d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     ' Amount is quantity times price minus the line discount, rounded to whole
                     ' units by the #,##0 format: 3 × 1,500 − 200 = 4,300.
@@ -823,13 +823,13 @@ Public Class FrmTrade
                     End If
                     d_price3 = d_price3 + d_price_all
 
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 4).ToString & "/" & _
-                            DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_상품명).ToString & "/" & _
+                            DGTradeSearch.Item(I, COL_규격).ToString, _
                             10)
 
-                    Buf_Piceqnt = DGTradeSearch.Item(I, 6).ToString & _
-                            "/" & DGTradeSearch.Item(I, 7).ToString & _
-                            "/" & DGTradeSearch.Item(I, 8).ToString
+                    Buf_Piceqnt = DGTradeSearch.Item(I, COL_박스).ToString & _
+                            "/" & DGTradeSearch.Item(I, COL_낱개).ToString & _
+                            "/" & DGTradeSearch.Item(I, COL_총수량).ToString
                     ' 19 characters of box/piece/total, a space and a 12-character amount make 32,
                     ' the width of the separator lines. PadLeft never shortens, so Substring cuts
                     ' the tail off an amount longer than 12 characters.
@@ -1101,20 +1101,20 @@ Public Class FrmTrade
 
             ' Same bound as the other layouts: the totals row is skipped.
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" Then
+                If DGTradeSearch.Item(I, COL_선택) = "√" Then
 
                     ' Here a blank total quantity, not "0", is priced as one unit, and no discount
                     ' is taken off: 3 × 1,500 = 4,500.
                     Buf_Piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "", "1", DGTradeSearch.Item(I, 8).ToString)
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
                     d_price_all = Format(Buf_Piceqnt * d_price, "#,##0")
                     ' d_price2 is the plain sum of every checked line, with no split into sales
                     ' and returns.
                     d_price2 = d_price2 + d_price_all
 
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString & "/" & _
-                            DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString & "/" & _
+                            DGTradeSearch.Item(I, COL_규격).ToString, _
                             8)
                     Printer.PrintText((Buf_Pname & " " & Buf_Piceqnt.PadLeft(5)) & _
                             Format(d_price_all, "#,##0").PadLeft(10) & vbCrLf, Temp)
@@ -1373,18 +1373,18 @@ Public Class FrmTrade
             ' First pass: checked rows with a quantity of zero or more count as sales. The second
             ' pass below takes the negative ones, so each row prints once.
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" AndAlso _
-                   Val(DGTradeSearch.Item(I, 8)) >= 0 Then 'qty
+                If DGTradeSearch.Item(I, COL_선택) = "√" AndAlso _
+                   Val(DGTradeSearch.Item(I, COL_총수량)) >= 0 Then 'qty
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
                     d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
                     d_price1 = d_price1 + d_price_all
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_규격).ToString, _
                         12)
                     Buf_Barcode = RPad(DGTradeSearch.Item(I, COL_바코드).ToString, _
                         12)
@@ -1419,18 +1419,18 @@ Public Class FrmTrade
             ' The count restarts so that the returns block shows its own number of lines.
             nCount = 0
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" AndAlso _
-                   Val(DGTradeSearch.Item(I, 8)) < 0 Then 'qty
+                If DGTradeSearch.Item(I, COL_선택) = "√" AndAlso _
+                   Val(DGTradeSearch.Item(I, COL_총수량)) < 0 Then 'qty
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
                     d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
                     d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
                     d_price2 = d_price2 + d_price_all
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_규격).ToString, _
                         12)
                     Buf_Barcode = RPad(DGTradeSearch.Item(I, COL_바코드).ToString, _
                         12)
