@@ -152,9 +152,9 @@ Public Class FrmTrade
         Try
 
             Select Case BuySale
-                Case 2
+                Case DealBuySale.eBuy
                     buyOrSale = "buy"
-                Case 3
+                Case DealBuySale.eSale
                     buyOrSale = "sale"
             End Select
 
