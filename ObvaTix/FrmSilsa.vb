@@ -142,13 +142,13 @@ Public Class FrmSilsa
             MessageBox.Show("검색된 상품이 없습니다")
 
             ' 상품공백
-        ElseIf DGProductStore.Item(0, 0).ToString = "" Then
+        ElseIf DGProductStore.Item(0, COL_코드).ToString = "" Then
             MessageBox.Show("상품를 입력해 주십시요")
             txtStorePro.Text = ""
             txtStorePro.Focus()
         Else ' 1건검색
-            txtStoreProCode.Text = DGProductStore.Item(0, 0).ToString
-            txtStorePro.Text = DGProductStore.Item(0, 1).ToString
+            txtStoreProCode.Text = DGProductStore.Item(0, COL_코드).ToString
+            txtStorePro.Text = DGProductStore.Item(0, COL_상품명).ToString
 
             '자동입력 체크
             If ChkStoreAutSave.Checked = True Then
@@ -565,8 +565,8 @@ Public Class FrmSilsa
 
             nRow = DGProductStore.CurrentCell.RowNumber
 
-            txtStoreProCode.Text = DGProductStore.Item(nRow, 0).ToString
-            txtStorePro.Text = DGProductStore.Item(nRow, 1).ToString
+            txtStoreProCode.Text = DGProductStore.Item(nRow, COL_코드).ToString
+            txtStorePro.Text = DGProductStore.Item(nRow, COL_상품명).ToString
 
             '자동입력 체크
             If ChkStoreAutSave.Checked = True Then
