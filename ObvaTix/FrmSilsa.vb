@@ -82,7 +82,6 @@ Public Class FrmSilsa
     '2007-09-03=======================================================
     Private Sub Load_Storage_Store()
         Dim intI As Int32
-        Dim StrRtn As String
         Dim sQry, sRet As String
         Dim arrData() As String
         Dim ex As Exception
@@ -327,17 +326,14 @@ Public Class FrmSilsa
             dtStoreOutput.Columns.Add(New DataColumn("현재고", GetType(String)))
             dtStoreOutput.Columns.Add(New DataColumn("실사수량", GetType(String)))
 
-            Dim nRow, nCol, aRow, aCol As Integer
+            Dim aRow As Integer
             Dim sRow() As String
             Dim Arr() As String
 
             ' 2008-02-25
-            Dim ds As DataSet
             Dim dr As DataRow
 
             sRet = sRet.Substring(1)
-
-            ds = New DataSet
 
             ' The trailing vbCr is removed so Split does not yield an empty last row.
             If Microsoft.VisualBasic.Right(sRet, 1) = vbCr Then

@@ -146,7 +146,6 @@ Public Class FrmTrade
         Dim m_TAX As Double = 0
         Dim m_DC As Double = 0
         Dim arrData As String()
-        Dim DataSet As DataSet
         Dim DataRow As DataRow
         Dim arrData_Line As String()
         Try
@@ -242,8 +241,6 @@ Public Class FrmTrade
                 dtResult.Columns.Add(New DataColumn("바코드", GetType(String)))
 
                 sTemp_sub = sTemp_sub.Substring(1)
-
-                DataSet = New DataSet
 
                 ' Drops one trailing vbCr so that Split does not produce an empty last row, which
                 ' would have too few fields. "a<tab>b<cr>c<tab>d<cr>" gives two rows, not three.
@@ -598,7 +595,6 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_Print1300_Box()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
@@ -621,27 +617,17 @@ Public Class FrmTrade
         Dim m_Caddr2 As String
         Dim m_Ctel As String
 
-        Dim m_sDate As String
         Dim m_CongName As String
         Dim m_CName As String
 
-        Dim Buf_Pname As String
         Dim Buf_Pnorm As String
         Dim Buf_Piceqnt As String
         Dim Buf_Qnt As String
-        Dim Buf_Price As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim sChulNo As String
-        Dim sBank As String
         Dim d_jan_money As Double
         Dim d_today_pay As Double
 
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
@@ -922,13 +908,11 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_print()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
         Dim d_price As String
         Dim d_price_all As Double
-        Dim d_price1 As Double
         Dim d_price2 As Double
 
         Dim d_jan_money As Double
@@ -948,13 +932,8 @@ Public Class FrmTrade
 
         Dim Buf_Pname As String
         Dim Buf_Piceqnt As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
@@ -1175,7 +1154,6 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_Print1300_Big()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
@@ -1198,28 +1176,17 @@ Public Class FrmTrade
         Dim m_Caddr2 As String
         Dim m_Ctel As String
 
-        Dim m_sDate As String
         Dim m_CongName As String
         Dim m_CName As String
 
         Dim Buf_Pname As String
         Dim Buf_Pnorm As String
-        Dim Buf_Piceqnt As String
         Dim Buf_Barcode As String
-        Dim Buf_Qnt As String
-        Dim Buf_Price As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim sChulNo As String
-        Dim sBank As String
         Dim d_jan_money As Double
         Dim d_today_pay As Double
 
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
