@@ -134,7 +134,7 @@ Public Class FrmTrade
         Dim dtResult As New DataTable("Trade")
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim str As Integer
+        Dim nRow As Integer
         Dim buyOrSale As String = ""
 
         Dim m_Total As Double = 0
@@ -247,10 +247,10 @@ Public Class FrmTrade
                 If Microsoft.VisualBasic.Right(sTemp_sub, 1) = vbCr Then sTemp_sub = Microsoft.VisualBasic.Left(sTemp_sub, Len(sTemp_sub) - 1)
 
                 arrData = sTemp_sub.Split(Convert.ToChar(vbCr))
-                For str = 0 To arrData.Length - 1
+                For nRow = 0 To arrData.Length - 1
                     ' Each row needs at least 15 tab-separated fields. A shorter row throws, the
                     ' load ends in the Catch, and the grid keeps what it showed before.
-                    arrData_Line = arrData(str).Split(Convert.ToChar(vbTab))
+                    arrData_Line = arrData(nRow).Split(Convert.ToChar(vbTab))
                     DataRow = dtResult.NewRow
                     DataRow(COL_선택) = ""
                     DataRow(COL_거래번호) = IIf(IsDBNull(arrData_Line(1)), "", arrData_Line(1))
@@ -599,7 +599,7 @@ Public Class FrmTrade
         Dim I%
         Dim arrData As String()
         Dim d_price As Double
-        Dim d_piece_box As Double
+        Dim d_dc As Double
         Dim d_piceqnt As Double
         Dim d_price1 As Double
         Dim d_price2 As Double
@@ -796,10 +796,10 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
                     ' Amount is quantity times price minus the line discount, rounded to whole
                     ' units by the #,##0 format: 3 × 1,500 − 200 = 4,300.
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     ' Positive amounts count as normal sales and zero or negative ones as returns;
                     ' d_price3 is the net. Lines of 4,300 and −1,000 give 4,300, −1,000 and 3,300.
                     If d_price_all > 0 Then
@@ -1162,7 +1162,7 @@ Public Class FrmTrade
         Dim d_price1 As Double
         Dim d_price2 As Double
         Dim d_price3 As Double
-        Dim d_piece_box As Double
+        Dim d_dc As Double
         Dim d_piceqnt As Double
 
         Dim m_Ccode As String
@@ -1346,8 +1346,8 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     d_price1 = d_price1 + d_price_all
                     Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
@@ -1364,7 +1364,7 @@ Public Class FrmTrade
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Barcode & " " & _
-                            Format(d_piece_box, "#,##0").PadLeft(7) & _
+                            Format(d_dc, "#,##0").PadLeft(7) & _
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Pnorm & " " & _
@@ -1392,8 +1392,8 @@ Public Class FrmTrade
                             Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
                     d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인))
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     d_price2 = d_price2 + d_price_all
                     Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
@@ -1408,7 +1408,7 @@ Public Class FrmTrade
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Barcode & " " & _
-                            Format(d_piece_box, "#,##0").PadLeft(7) & _
+                            Format(d_dc, "#,##0").PadLeft(7) & _
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Pnorm & " " & _
