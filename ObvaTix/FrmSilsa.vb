@@ -403,7 +403,7 @@ Public Class FrmSilsa
         Dim sRet As String
         Dim nScode As Integer
         Dim sPcode, sPdate, sQry As String
-        Dim nPrice As Double
+        Dim nQnt As Double
         Dim sMthCode As String = ""
         Dim sUpDown As String = ""
         Dim nGubun As Integer
@@ -429,7 +429,7 @@ Public Class FrmSilsa
             sPdate = Microsoft.VisualBasic.Left(DataFormatChange(DTPstore.Value.ToShortDateString), 10)
             sPcode = txtStoreProCode.Text
             ' Val reads leading digits only: "12a" gives 12 and non-numeric text gives 0.
-            nPrice = Val(txtStoreNum.Text)
+            nQnt = Val(txtStoreNum.Text)
 
             ' 일반 : 007
             sMthCode = "007"
@@ -450,7 +450,7 @@ Public Class FrmSilsa
             sQry = g_sLogginID & vbTab & g_sUsercode & vbTab & sMthCode & vbTab & "10" & vbCr
             ' One record per line: mode (1 new, 2 existing), date, ocode, store, product, counted
             ' quantity, previously saved quantity.
-            sQry = sQry & sUpDown & vbTab & sPdate & vbTab & g_nOcode & vbTab & nScode & vbTab & sPcode & vbTab & nPrice & vbTab & g_pQut & vbCr
+            sQry = sQry & sUpDown & vbTab & sPdate & vbTab & g_nOcode & vbTab & nScode & vbTab & sPcode & vbTab & nQnt & vbTab & g_pQut & vbCr
 
             sRet = GetSQLResult(sQry)  '/2010-07-19
 
