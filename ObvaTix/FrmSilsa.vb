@@ -82,7 +82,6 @@ Public Class FrmSilsa
     '2007-09-03=======================================================
     Private Sub Load_Storage_Store()
         Dim intI As Int32
-        Dim StrRtn As String
         Dim sQry, sRet As String
         Dim arrData() As String
         Dim ex As Exception
@@ -142,13 +141,13 @@ Public Class FrmSilsa
             MessageBox.Show("검색된 상품이 없습니다")
 
             ' 상품공백
-        ElseIf DGProductStore.Item(0, 0).ToString = "" Then
+        ElseIf DGProductStore.Item(0, COL_코드).ToString = "" Then
             MessageBox.Show("상품를 입력해 주십시요")
             txtStorePro.Text = ""
             txtStorePro.Focus()
         Else ' 1건검색
-            txtStoreProCode.Text = DGProductStore.Item(0, 0).ToString
-            txtStorePro.Text = DGProductStore.Item(0, 1).ToString
+            txtStoreProCode.Text = DGProductStore.Item(0, COL_코드).ToString
+            txtStorePro.Text = DGProductStore.Item(0, COL_상품명).ToString
 
             '자동입력 체크
             If ChkStoreAutSave.Checked = True Then
@@ -327,17 +326,14 @@ Public Class FrmSilsa
             dtStoreOutput.Columns.Add(New DataColumn("현재고", GetType(String)))
             dtStoreOutput.Columns.Add(New DataColumn("실사수량", GetType(String)))
 
-            Dim nRow, nCol, aRow, aCol As Integer
+            Dim aRow As Integer
             Dim sRow() As String
             Dim Arr() As String
 
             ' 2008-02-25
-            Dim ds As DataSet
             Dim dr As DataRow
 
             sRet = sRet.Substring(1)
-
-            ds = New DataSet
 
             ' The trailing vbCr is removed so Split does not yield an empty last row.
             If Microsoft.VisualBasic.Right(sRet, 1) = vbCr Then
@@ -407,7 +403,7 @@ Public Class FrmSilsa
         Dim sRet As String
         Dim nScode As Integer
         Dim sPcode, sPdate, sQry As String
-        Dim nPrice As Double
+        Dim nQnt As Double
         Dim sMthCode As String = ""
         Dim sUpDown As String = ""
         Dim nGubun As Integer
@@ -433,7 +429,7 @@ Public Class FrmSilsa
             sPdate = Microsoft.VisualBasic.Left(DataFormatChange(DTPstore.Value.ToShortDateString), 10)
             sPcode = txtStoreProCode.Text
             ' Val reads leading digits only: "12a" gives 12 and non-numeric text gives 0.
-            nPrice = Val(txtStoreNum.Text)
+            nQnt = Val(txtStoreNum.Text)
 
             ' 일반 : 007
             sMthCode = "007"
@@ -454,7 +450,7 @@ Public Class FrmSilsa
             sQry = g_sLogginID & vbTab & g_sUsercode & vbTab & sMthCode & vbTab & "10" & vbCr
             ' One record per line: mode (1 new, 2 existing), date, ocode, store, product, counted
             ' quantity, previously saved quantity.
-            sQry = sQry & sUpDown & vbTab & sPdate & vbTab & g_nOcode & vbTab & nScode & vbTab & sPcode & vbTab & nPrice & vbTab & g_pQut & vbCr
+            sQry = sQry & sUpDown & vbTab & sPdate & vbTab & g_nOcode & vbTab & nScode & vbTab & sPcode & vbTab & nQnt & vbTab & g_pQut & vbCr
 
             sRet = GetSQLResult(sQry)  '/2010-07-19
 
@@ -565,8 +561,8 @@ Public Class FrmSilsa
 
             nRow = DGProductStore.CurrentCell.RowNumber
 
-            txtStoreProCode.Text = DGProductStore.Item(nRow, 0).ToString
-            txtStorePro.Text = DGProductStore.Item(nRow, 1).ToString
+            txtStoreProCode.Text = DGProductStore.Item(nRow, COL_코드).ToString
+            txtStorePro.Text = DGProductStore.Item(nRow, COL_상품명).ToString
 
             '자동입력 체크
             If ChkStoreAutSave.Checked = True Then

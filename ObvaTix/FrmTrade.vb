@@ -8,7 +8,7 @@ Public Class FrmTrade
     ''' Rows from the last search, including the totals row. The print loops use it as their bound.
     ''' </summary>
     Private m_RowCount As Integer
-#Region "T99_Trade grid Column Value"
+#Region "Trade grid Column Value"
     ''' <summary>
     ''' Grid column indexes, in the order of the table built in GradeReset and Load_Search_Trader.
     ''' COL_할인 and COL_바코드 are read when printing.
@@ -134,7 +134,7 @@ Public Class FrmTrade
         Dim dtResult As New DataTable("Trade")
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim str As Integer
+        Dim nRow As Integer
         Dim buyOrSale As String = ""
 
         Dim m_Total As Double = 0
@@ -146,15 +146,14 @@ Public Class FrmTrade
         Dim m_TAX As Double = 0
         Dim m_DC As Double = 0
         Dim arrData As String()
-        Dim DataSet As DataSet
         Dim DataRow As DataRow
         Dim arrData_Line As String()
         Try
 
             Select Case BuySale
-                Case 2
+                Case DealBuySale.eBuy
                     buyOrSale = "buy"
-                Case 3
+                Case DealBuySale.eSale
                     buyOrSale = "sale"
             End Select
 
@@ -243,35 +242,33 @@ Public Class FrmTrade
 
                 sTemp_sub = sTemp_sub.Substring(1)
 
-                DataSet = New DataSet
-
                 ' Drops one trailing vbCr so that Split does not produce an empty last row, which
                 ' would have too few fields. "a<tab>b<cr>c<tab>d<cr>" gives two rows, not three.
                 If Microsoft.VisualBasic.Right(sTemp_sub, 1) = vbCr Then sTemp_sub = Microsoft.VisualBasic.Left(sTemp_sub, Len(sTemp_sub) - 1)
 
                 arrData = sTemp_sub.Split(Convert.ToChar(vbCr))
-                For str = 0 To arrData.Length - 1
+                For nRow = 0 To arrData.Length - 1
                     ' Each row needs at least 15 tab-separated fields. A shorter row throws, the
                     ' load ends in the Catch, and the grid keeps what it showed before.
-                    arrData_Line = arrData(str).Split(Convert.ToChar(vbTab))
+                    arrData_Line = arrData(nRow).Split(Convert.ToChar(vbTab))
                     DataRow = dtResult.NewRow
-                    DataRow(0) = ""
-                    DataRow(1) = IIf(IsDBNull(arrData_Line(1)), "", arrData_Line(1))
-                    DataRow(2) = IIf(IsDBNull(arrData_Line(2)), "", arrData_Line(2))
-                    DataRow(3) = IIf(IsDBNull(arrData_Line(3)), "", arrData_Line(3))
-                    DataRow(4) = IIf(IsDBNull(arrData_Line(4)), "", arrData_Line(4))
+                    DataRow(COL_선택) = ""
+                    DataRow(COL_거래번호) = IIf(IsDBNull(arrData_Line(1)), "", arrData_Line(1))
+                    DataRow(COL_거래일자) = IIf(IsDBNull(arrData_Line(2)), "", arrData_Line(2))
+                    DataRow(COL_상품코드) = IIf(IsDBNull(arrData_Line(3)), "", arrData_Line(3))
+                    DataRow(COL_상품명) = IIf(IsDBNull(arrData_Line(4)), "", arrData_Line(4))
 
-                    DataRow(5) = IIf(IsDBNull(arrData_Line(5)), "", arrData_Line(5))
-                    DataRow(6) = IIf(IsDBNull(arrData_Line(6)), "", arrData_Line(6))
-                    DataRow(7) = IIf(IsDBNull(arrData_Line(7)), "", arrData_Line(7))
-                    DataRow(8) = IIf(IsDBNull(arrData_Line(8)), "", arrData_Line(8))
-                    DataRow(9) = IIf(IsDBNull(arrData_Line(9)), "", MFormat(arrData_Line(9)))
+                    DataRow(COL_규격) = IIf(IsDBNull(arrData_Line(5)), "", arrData_Line(5))
+                    DataRow(COL_박스) = IIf(IsDBNull(arrData_Line(6)), "", arrData_Line(6))
+                    DataRow(COL_낱개) = IIf(IsDBNull(arrData_Line(7)), "", arrData_Line(7))
+                    DataRow(COL_총수량) = IIf(IsDBNull(arrData_Line(8)), "", arrData_Line(8))
+                    DataRow(COL_단가) = IIf(IsDBNull(arrData_Line(9)), "", MFormat(arrData_Line(9)))
 
-                    DataRow(10) = IIf(IsDBNull(arrData_Line(10)), "", MFormat(arrData_Line(10)))
-                    DataRow(11) = IIf(IsDBNull(arrData_Line(11)), "", MFormat(arrData_Line(11)))
-                    DataRow(12) = IIf(IsDBNull(arrData_Line(12)), "", MFormat(arrData_Line(12)))
-                    DataRow(13) = IIf(IsDBNull(arrData_Line(13)), "", MFormat(arrData_Line(13)))
-                    DataRow(14) = IIf(IsDBNull(arrData_Line(14)), "", arrData_Line(14))
+                    DataRow(COL_공급가액) = IIf(IsDBNull(arrData_Line(10)), "", MFormat(arrData_Line(10)))
+                    DataRow(COL_부가세) = IIf(IsDBNull(arrData_Line(11)), "", MFormat(arrData_Line(11)))
+                    DataRow(COL_할인) = IIf(IsDBNull(arrData_Line(12)), "", MFormat(arrData_Line(12)))
+                    DataRow(COL_합계) = IIf(IsDBNull(arrData_Line(13)), "", MFormat(arrData_Line(13)))
+                    DataRow(COL_바코드) = IIf(IsDBNull(arrData_Line(14)), "", arrData_Line(14))
 
 
                     ' Totals are summed from the raw reply fields, not from the MFormat-ed cells.
@@ -292,22 +289,22 @@ Public Class FrmTrade
 
                 ' The totals row always goes last. The print loops depend on this and skip it.
                 DataRow = dtResult.NewRow
-                DataRow(0) = ""
-                DataRow(1) = "합계"
-                DataRow(2) = "합계"
-                DataRow(3) = ""
-                DataRow(4) = ""
-                DataRow(5) = ""
-                DataRow(6) = m_Box.ToString
-                DataRow(7) = m_Piece.ToString
-                DataRow(8) = m_Qty.ToString
-                DataRow(9) = MFormat(m_Price.ToString)
+                DataRow(COL_선택) = ""
+                DataRow(COL_거래번호) = "합계"
+                DataRow(COL_거래일자) = "합계"
+                DataRow(COL_상품코드) = ""
+                DataRow(COL_상품명) = ""
+                DataRow(COL_규격) = ""
+                DataRow(COL_박스) = m_Box.ToString
+                DataRow(COL_낱개) = m_Piece.ToString
+                DataRow(COL_총수량) = m_Qty.ToString
+                DataRow(COL_단가) = MFormat(m_Price.ToString)
 
-                DataRow(10) = MFormat(m_AMOUNT.ToString)
-                DataRow(11) = MFormat(m_TAX.ToString)
-                DataRow(12) = MFormat(m_DC.ToString)
-                DataRow(13) = MFormat(m_Total.ToString)
-                DataRow(14) = ""
+                DataRow(COL_공급가액) = MFormat(m_AMOUNT.ToString)
+                DataRow(COL_부가세) = MFormat(m_TAX.ToString)
+                DataRow(COL_할인) = MFormat(m_DC.ToString)
+                DataRow(COL_합계) = MFormat(m_Total.ToString)
+                DataRow(COL_바코드) = ""
                 dtResult.Rows.Add(DataRow)
 
                 DG1.DataSource = dtResult
@@ -598,12 +595,11 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_Print1300_Box()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
         Dim d_price As Double
-        Dim d_piece_box As Double
+        Dim d_dc As Double
         Dim d_piceqnt As Double
         Dim d_price1 As Double
         Dim d_price2 As Double
@@ -621,27 +617,17 @@ Public Class FrmTrade
         Dim m_Caddr2 As String
         Dim m_Ctel As String
 
-        Dim m_sDate As String
         Dim m_CongName As String
         Dim m_CName As String
 
-        Dim Buf_Pname As String
         Dim Buf_Pnorm As String
         Dim Buf_Piceqnt As String
         Dim Buf_Qnt As String
-        Dim Buf_Price As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim sChulNo As String
-        Dim sBank As String
         Dim d_jan_money As Double
         Dim d_today_pay As Double
 
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
@@ -803,17 +789,17 @@ Public Class FrmTrade
             d_price3 = 0
             Dim nCount As Integer = 0
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" Then
+                If DGTradeSearch.Item(I, COL_선택) = "√" Then
 
                     ' A total quantity of exactly "0" is priced as one unit.
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
                     ' Amount is quantity times price minus the line discount, rounded to whole
                     ' units by the #,##0 format: 3 × 1,500 − 200 = 4,300.
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     ' Positive amounts count as normal sales and zero or negative ones as returns;
                     ' d_price3 is the net. Lines of 4,300 and −1,000 give 4,300, −1,000 and 3,300.
                     If d_price_all > 0 Then
@@ -823,13 +809,13 @@ Public Class FrmTrade
                     End If
                     d_price3 = d_price3 + d_price_all
 
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 4).ToString & "/" & _
-                            DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_상품명).ToString & "/" & _
+                            DGTradeSearch.Item(I, COL_규격).ToString, _
                             10)
 
-                    Buf_Piceqnt = DGTradeSearch.Item(I, 6).ToString & _
-                            "/" & DGTradeSearch.Item(I, 7).ToString & _
-                            "/" & DGTradeSearch.Item(I, 8).ToString
+                    Buf_Piceqnt = DGTradeSearch.Item(I, COL_박스).ToString & _
+                            "/" & DGTradeSearch.Item(I, COL_낱개).ToString & _
+                            "/" & DGTradeSearch.Item(I, COL_총수량).ToString
                     ' 19 characters of box/piece/total, a space and a 12-character amount make 32,
                     ' the width of the separator lines. PadLeft never shortens, so Substring cuts
                     ' the tail off an amount longer than 12 characters.
@@ -922,13 +908,11 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_print()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
         Dim d_price As String
         Dim d_price_all As Double
-        Dim d_price1 As Double
         Dim d_price2 As Double
 
         Dim d_jan_money As Double
@@ -948,13 +932,8 @@ Public Class FrmTrade
 
         Dim Buf_Pname As String
         Dim Buf_Piceqnt As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
@@ -1101,20 +1080,20 @@ Public Class FrmTrade
 
             ' Same bound as the other layouts: the totals row is skipped.
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" Then
+                If DGTradeSearch.Item(I, COL_선택) = "√" Then
 
                     ' Here a blank total quantity, not "0", is priced as one unit, and no discount
                     ' is taken off: 3 × 1,500 = 4,500.
                     Buf_Piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "", "1", DGTradeSearch.Item(I, 8).ToString)
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
                     d_price_all = Format(Buf_Piceqnt * d_price, "#,##0")
                     ' d_price2 is the plain sum of every checked line, with no split into sales
                     ' and returns.
                     d_price2 = d_price2 + d_price_all
 
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString & "/" & _
-                            DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString & "/" & _
+                            DGTradeSearch.Item(I, COL_규격).ToString, _
                             8)
                     Printer.PrintText((Buf_Pname & " " & Buf_Piceqnt.PadLeft(5)) & _
                             Format(d_price_all, "#,##0").PadLeft(10) & vbCrLf, Temp)
@@ -1175,7 +1154,6 @@ Public Class FrmTrade
     ''' </summary>
     Private Sub Blue_Print1300_Big()
         Dim Printer As New Bluebird.BIP.Printer.Printer
-        Dim szResult$ = ""
         Dim Temp As Long
         Dim I%
         Dim arrData As String()
@@ -1184,7 +1162,7 @@ Public Class FrmTrade
         Dim d_price1 As Double
         Dim d_price2 As Double
         Dim d_price3 As Double
-        Dim d_piece_box As Double
+        Dim d_dc As Double
         Dim d_piceqnt As Double
 
         Dim m_Ccode As String
@@ -1198,28 +1176,17 @@ Public Class FrmTrade
         Dim m_Caddr2 As String
         Dim m_Ctel As String
 
-        Dim m_sDate As String
         Dim m_CongName As String
         Dim m_CName As String
 
         Dim Buf_Pname As String
         Dim Buf_Pnorm As String
-        Dim Buf_Piceqnt As String
         Dim Buf_Barcode As String
-        Dim Buf_Qnt As String
-        Dim Buf_Price As String
-        Dim LineMessage As String
-        Dim sCustInfo As String
         Dim sTemp As String
         Dim sTemp_sub As String
-        Dim sChulNo As String
-        Dim sBank As String
         Dim d_jan_money As Double
         Dim d_today_pay As Double
 
-
-        Dim buff(2) As Byte
-        Dim sBarCode As String = ""
 
         Try
 
@@ -1373,18 +1340,18 @@ Public Class FrmTrade
             ' First pass: checked rows with a quantity of zero or more count as sales. The second
             ' pass below takes the negative ones, so each row prints once.
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" AndAlso _
-                   Val(DGTradeSearch.Item(I, 8)) >= 0 Then 'qty
+                If DGTradeSearch.Item(I, COL_선택) = "√" AndAlso _
+                   Val(DGTradeSearch.Item(I, COL_총수량)) >= 0 Then 'qty
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     d_price1 = d_price1 + d_price_all
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_규격).ToString, _
                         12)
                     Buf_Barcode = RPad(DGTradeSearch.Item(I, COL_바코드).ToString, _
                         12)
@@ -1397,7 +1364,7 @@ Public Class FrmTrade
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Barcode & " " & _
-                            Format(d_piece_box, "#,##0").PadLeft(7) & _
+                            Format(d_dc, "#,##0").PadLeft(7) & _
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Pnorm & " " & _
@@ -1419,18 +1386,18 @@ Public Class FrmTrade
             ' The count restarts so that the returns block shows its own number of lines.
             nCount = 0
             For I = 0 To m_RowCount - 2
-                If DGTradeSearch.Item(I, 0) = "√" AndAlso _
-                   Val(DGTradeSearch.Item(I, 8)) < 0 Then 'qty
+                If DGTradeSearch.Item(I, COL_선택) = "√" AndAlso _
+                   Val(DGTradeSearch.Item(I, COL_총수량)) < 0 Then 'qty
                     d_piceqnt = IIf( _
-                            Trim(DGTradeSearch.Item(I, 8).ToString) = "0", "1", DGTradeSearch.Item(I, 8).ToString)
+                            Trim(DGTradeSearch.Item(I, COL_총수량).ToString) = "0", "1", DGTradeSearch.Item(I, COL_총수량).ToString)
 
-                    d_price = Trim(DGTradeSearch.Item(I, 9).ToString)
-                    d_piece_box = Trim(DGTradeSearch.Item(I, COL_할인.ToString))
-                    d_price_all = Format((d_piceqnt * d_price) - d_piece_box, "#,##0")
+                    d_price = Trim(DGTradeSearch.Item(I, COL_단가).ToString)
+                    d_dc = Trim(DGTradeSearch.Item(I, COL_할인))
+                    d_price_all = Format((d_piceqnt * d_price) - d_dc, "#,##0")
                     d_price2 = d_price2 + d_price_all
-                    Buf_Pname = RPad(DGTradeSearch.Item(I, 4).ToString, _
+                    Buf_Pname = RPad(DGTradeSearch.Item(I, COL_상품명).ToString, _
                             10)
-                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, 5).ToString, _
+                    Buf_Pnorm = RPad(DGTradeSearch.Item(I, COL_규격).ToString, _
                         12)
                     Buf_Barcode = RPad(DGTradeSearch.Item(I, COL_바코드).ToString, _
                         12)
@@ -1441,7 +1408,7 @@ Public Class FrmTrade
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Barcode & " " & _
-                            Format(d_piece_box, "#,##0").PadLeft(7) & _
+                            Format(d_dc, "#,##0").PadLeft(7) & _
                             vbCrLf, Temp)
 
                     Printer.PrintText(Buf_Pnorm & " " & _
