@@ -68,9 +68,6 @@ Module ModMain
         eSale = 3
     End Enum
 
-    Public Enum eProgFalg
-        Flg_Read = 0
-    End Enum
    
     Function GetSQLResult(ByVal SendMsg As String) As String '조회문 보내기
         Dim mPort As Integer = Val(GetOptionValue("ServerPort", "50002"))

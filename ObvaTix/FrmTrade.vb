@@ -569,7 +569,7 @@ Public Class FrmTrade
 
         ' Printer option 0 prints the one-line-per-item layout, 1 the three-line layout and 2 the
         ' box/piece layout. Any other value prints nothing.
-        nPrinter = Val(GetOptionValue("Printer", eProgFalg.Flg_Read))
+        nPrinter = Val(GetOptionValue("Printer", 0))
         ' For i = 1 To i works because VB evaluates the upper bound once on entry, so i copies
         ' print. A blank or zero option prints none.
         i = Val(PrintPageNum_Opt)
