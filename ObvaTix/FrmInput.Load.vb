@@ -3,7 +3,6 @@ Imports bbpdaapi.BBPDA
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
 
-
     Public Sub InitForm(ByVal code As String, ByVal name As String)
         txtCcode.Text = code
         txtCName.Text = name

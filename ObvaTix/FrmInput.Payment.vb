@@ -50,7 +50,6 @@ Partial Public Class FrmInput
                 Case 1
                 Case 2
 
-
                     If Trim(txtCcode.Text) = "" Or Trim(txtCName.Text) = "" Then
                         MessageBox.Show("거래처를 먼저 검색해 주세요")
                         Exit Sub

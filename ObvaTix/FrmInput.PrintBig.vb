@@ -4,7 +4,6 @@ Imports System.Data.SqlServerCe
 Partial Public Class FrmInput
     Inherits System.Windows.Forms.Form
 
-
     ''' <summary>
     ''' All three queries run before the printer is opened, so a failed query returns without
     ''' printing anything.

@@ -134,7 +134,6 @@ Partial Public Class FrmInput
     Friend WithEvents pnlPrint As System.Windows.Forms.Panel
     Friend WithEvents Button1 As System.Windows.Forms.Button
 
-
     Private m_iPricenm As Integer   'm_iPricenm == 낱개가입금
     Private m_sTblnm As String      '적용할 table 명
     Private m_RowCount As Integer

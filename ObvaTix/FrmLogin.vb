@@ -105,7 +105,6 @@ Public Class FrmLogin
                 sr.Close()
                 Exit Sub
             End If
-
         Loop
 
         sr.Close()
